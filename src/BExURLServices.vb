@@ -75,9 +75,9 @@ Public Class BExURLServices
 
 
     Public Shared Function ConstructURL3x(Optional ByVal iService As UrlService = UrlService.HttpxBExDefault, _
-                                            Optional ByVal iSuffix As String = String.Empty, _
+                                            Optional ByVal iSuffix As String = "", _
                                             Optional ByRef e_subrc As Integer = -99, _
-                                            Optional ByRef e_max_message_type As String = String.Empty, _
+                                            Optional ByRef e_max_message_type As String = "", _
                                             Optional ByRef e_t_messages As RSWAD.BICS_PROV_T_MESSAGE = Nothing, _
                                             Optional ByRef e_exception As Exception = Nothing _
                                             ) As String

@@ -30,7 +30,7 @@ Public Class RRXWSrfc
     End Function
 
 
-    Public Property SAPConnection() As BExSAPConnection
+    Public Property SAPConnection() As BExSAPConnection Implements IRRXWS.SAPConnection
         Get
             Return mConnection
         End Get
@@ -98,7 +98,7 @@ Public Class RRXWSrfc
     ''' Whatever tables the caller passed in are discarded and replaced by new empty ones before the
     ''' call, and those new tables receive the results.
     ''' </summary>
-    Public Sub RRXWS_RENDERER_GET_I_CreateET(ByRef E_T_ATTRIBUTE As RRXWS_ATTRIBUTETable, ByRef E_T_ATTR_DEP As RRXWS_RENDERER_DEPTable, ByRef E_T_FIXVAL As RRXW1_FIXVALTable, ByRef E_T_RENDERER As RRXWS_RENDERERTable, ByRef E_T_RETURN As BAPIRET2Table)
+    Public Sub RRXWS_RENDERER_GET_I_CreateET(ByRef E_T_ATTRIBUTE As RRXWS_ATTRIBUTETable, ByRef E_T_ATTR_DEP As RRXWS_RENDERER_DEPTable, ByRef E_T_FIXVAL As RRXW1_FIXVALTable, ByRef E_T_RENDERER As RRXWS_RENDERERTable, ByRef E_T_RETURN As BAPIRET2Table) Implements IRRXWS.RRXWS_RENDERER_GET_I_CreateET
         E_T_ATTRIBUTE = New RRXWS_ATTRIBUTETable
         E_T_ATTR_DEP = New RRXWS_RENDERER_DEPTable
         E_T_FIXVAL = New RRXW1_FIXVALTable
@@ -121,7 +121,7 @@ Public Class RRXWSrfc
     ''' Makes no backend call. It only gives the caller empty tables of the right types for this
     ''' function.
     ''' </summary>
-    Public Sub RRXWS_RENDERER_GET_I_CreateTables(ByRef E_T_ATTRIBUTE As RRXWS_ATTRIBUTETable, ByRef E_T_ATTR_DEP As RRXWS_RENDERER_DEPTable, ByRef E_T_FIXVAL As RRXW1_FIXVALTable, ByRef E_T_RENDERER As RRXWS_RENDERERTable, ByRef E_T_RETURN As BAPIRET2Table)
+    Public Sub RRXWS_RENDERER_GET_I_CreateTables(ByRef E_T_ATTRIBUTE As RRXWS_ATTRIBUTETable, ByRef E_T_ATTR_DEP As RRXWS_RENDERER_DEPTable, ByRef E_T_FIXVAL As RRXW1_FIXVALTable, ByRef E_T_RENDERER As RRXWS_RENDERERTable, ByRef E_T_RETURN As BAPIRET2Table) Implements IRRXWS.RRXWS_RENDERER_GET_I_CreateTables
         E_T_ATTRIBUTE = New RRXWS_ATTRIBUTETable
         E_T_ATTR_DEP = New RRXWS_RENDERER_DEPTable
         E_T_FIXVAL = New RRXW1_FIXVALTable
@@ -151,7 +151,7 @@ Public Class RRXWSrfc
     ''' Only E_T_HTML is allocated. C_S_RETURN is a structure rather than a table, so it is passed
     ''' on as the caller gave it.
     ''' </summary>
-    Public Sub RRXWS_GET_ITEM_TAG_CreateET(ByRef I_ITEMID As String, ByRef I_ITEM_NAME As String, ByRef I_VIEWID As String, ByRef I_VIEW_NAME As String, ByRef I_WBID_ITEM As String, ByRef I_WBID_VIEW As String, ByRef C_S_RETURN As BAPIRET2, ByRef E_T_HTML As W3HTMLTable)
+    Public Sub RRXWS_GET_ITEM_TAG_CreateET(ByRef I_ITEMID As String, ByRef I_ITEM_NAME As String, ByRef I_VIEWID As String, ByRef I_VIEW_NAME As String, ByRef I_WBID_ITEM As String, ByRef I_WBID_VIEW As String, ByRef C_S_RETURN As BAPIRET2, ByRef E_T_HTML As W3HTMLTable) Implements IRRXWS.RRXWS_GET_ITEM_TAG_CreateET
         E_T_HTML = New W3HTMLTable
 
         Try
@@ -166,7 +166,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_GET_ITEM_TAG_CreateTables(ByRef E_T_HTML As W3HTMLTable)
+    Public Sub RRXWS_GET_ITEM_TAG_CreateTables(ByRef E_T_HTML As W3HTMLTable) Implements IRRXWS.RRXWS_GET_ITEM_TAG_CreateTables
         E_T_HTML = New W3HTMLTable
     End Sub
 
@@ -190,7 +190,7 @@ Public Class RRXWSrfc
     ''' I_T_PARAMS is input and is not allocated here, so the caller must create and fill it before
     ''' calling. Only the two output tables are replaced.
     ''' </summary>
-    Public Sub RRXWS_WEBPUBGETF4_CreateET(ByRef E_SUBRC As Integer, ByRef I_T_PARAMS As RSWEBPUB_S_PARAMETERTable, ByRef E_T_CHAVT As RSWEBPUB_S_ATR_F4Table, ByRef E_T_HTML As W3HTMLTable)
+    Public Sub RRXWS_WEBPUBGETF4_CreateET(ByRef E_SUBRC As Integer, ByRef I_T_PARAMS As RSWEBPUB_S_PARAMETERTable, ByRef E_T_CHAVT As RSWEBPUB_S_ATR_F4Table, ByRef E_T_HTML As W3HTMLTable) Implements IRRXWS.RRXWS_WEBPUBGETF4_CreateET
         E_T_CHAVT = New RSWEBPUB_S_ATR_F4Table
         E_T_HTML = New W3HTMLTable
 
@@ -210,7 +210,7 @@ Public Class RRXWSrfc
     ''' Unlike _CreateET, this also allocates the input table I_T_PARAMS, so a caller can get every
     ''' table from here and fill the parameters itself.
     ''' </summary>
-    Public Sub RRXWS_WEBPUBGETF4_CreateTables(ByRef I_T_PARAMS As RSWEBPUB_S_PARAMETERTable, ByRef E_T_CHAVT As RSWEBPUB_S_ATR_F4Table, ByRef E_T_HTML As W3HTMLTable)
+    Public Sub RRXWS_WEBPUBGETF4_CreateTables(ByRef I_T_PARAMS As RSWEBPUB_S_PARAMETERTable, ByRef E_T_CHAVT As RSWEBPUB_S_ATR_F4Table, ByRef E_T_HTML As W3HTMLTable) Implements IRRXWS.RRXWS_WEBPUBGETF4_CreateTables
         I_T_PARAMS = New RSWEBPUB_S_PARAMETERTable
         E_T_CHAVT = New RSWEBPUB_S_ATR_F4Table
         E_T_HTML = New W3HTMLTable
@@ -233,7 +233,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_GET_ITEM_TAG_I_CreateET(ByRef I_ITEMID As String, ByRef I_ITEM_NAME As String, ByRef I_VIEWID As String, ByRef I_VIEW_NAME As String, ByRef I_WBID_ITEM As String, ByRef I_WBID_VIEW As String, ByRef E_T_ITEM As W3HTMLTable)
+    Public Sub RRXWS_GET_ITEM_TAG_I_CreateET(ByRef I_ITEMID As String, ByRef I_ITEM_NAME As String, ByRef I_VIEWID As String, ByRef I_VIEW_NAME As String, ByRef I_WBID_ITEM As String, ByRef I_WBID_VIEW As String, ByRef E_T_ITEM As W3HTMLTable) Implements IRRXWS.RRXWS_GET_ITEM_TAG_I_CreateET
         E_T_ITEM = New W3HTMLTable
 
         Try
@@ -248,7 +248,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_GET_ITEM_TAG_I_CreateTables(ByRef E_T_ITEM As W3HTMLTable)
+    Public Sub RRXWS_GET_ITEM_TAG_I_CreateTables(ByRef E_T_ITEM As W3HTMLTable) Implements IRRXWS.RRXWS_GET_ITEM_TAG_I_CreateTables
         E_T_ITEM = New W3HTMLTable
     End Sub
 
@@ -275,7 +275,7 @@ Public Class RRXWSrfc
     ''' Nothing is allocated here, because replacing C_T_PARAMS would throw away the request it
     ''' carries. The caller must pass it in filled.
     ''' </summary>
-    Public Sub RRXWS_WEB_PUB_GET_F4_LIST_CreateET(ByRef E_SUBRC As Integer, ByRef C_T_PARAMS As RRXWS_S_F4_LISTTable)
+    Public Sub RRXWS_WEB_PUB_GET_F4_LIST_CreateET(ByRef E_SUBRC As Integer, ByRef C_T_PARAMS As RRXWS_S_F4_LISTTable) Implements IRRXWS.RRXWS_WEB_PUB_GET_F4_LIST_CreateET
 
         Try
 
@@ -292,7 +292,7 @@ Public Class RRXWSrfc
     ''' <summary>
     ''' Gives an empty C_T_PARAMS for the caller to fill before calling RRXWS_WEB_PUB_GET_F4_LIST.
     ''' </summary>
-    Public Sub RRXWS_WEB_PUB_GET_F4_LIST_CreateTables(ByRef C_T_PARAMS As RRXWS_S_F4_LISTTable)
+    Public Sub RRXWS_WEB_PUB_GET_F4_LIST_CreateTables(ByRef C_T_PARAMS As RRXWS_S_F4_LISTTable) Implements IRRXWS.RRXWS_WEB_PUB_GET_F4_LIST_CreateTables
         C_T_PARAMS = New RRXWS_S_F4_LISTTable
     End Sub
 
@@ -315,7 +315,7 @@ Public Class RRXWSrfc
     ''' <summary>
     ''' Only the three output tables are replaced. The three IDs are passed through unchanged.
     ''' </summary>
-    Public Sub RRXWS_LOAD_ITEM_I_CreateET(ByRef I_ITEMID As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_RENDER_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_RETURN As BAPIRET2Table)
+    Public Sub RRXWS_LOAD_ITEM_I_CreateET(ByRef I_ITEMID As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_RENDER_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_RETURN As BAPIRET2Table) Implements IRRXWS.RRXWS_LOAD_ITEM_I_CreateET
         E_T_CUSTOM_ATR = New BAPICONTENTable
         E_T_RENDER_ATR = New RRXWS_RENDER_ATRTable
         E_T_RETURN = New BAPIRET2Table
@@ -332,7 +332,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_LOAD_ITEM_I_CreateTables(ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_RENDER_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_RETURN As BAPIRET2Table)
+    Public Sub RRXWS_LOAD_ITEM_I_CreateTables(ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_RENDER_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_RETURN As BAPIRET2Table) Implements IRRXWS.RRXWS_LOAD_ITEM_I_CreateTables
         E_T_CUSTOM_ATR = New BAPICONTENTable
         E_T_RENDER_ATR = New RRXWS_RENDER_ATRTable
         E_T_RETURN = New BAPIRET2Table
@@ -359,7 +359,7 @@ Public Class RRXWSrfc
     ''' Only E_T_MSG is allocated. All ten I_T_ tables carry the view being saved, so the caller
     ''' must supply them.
     ''' </summary>
-    Public Sub RRXWS_SAVE_VIEW_CreateET(ByRef I_DESCRIPTION As String, ByRef I_OVERWRITE As String, ByRef I_VIEWID As String, ByRef I_VIEWIDGLOBAL As String, ByRef I_WBID As String, ByRef C_S_RETURN As BAPIRET2, ByRef E_SUBRC As Integer, ByRef I_T_ATR As RRX_ATRTable, ByRef I_T_CEL As RRX_CELTable, ByRef I_T_CON As RRX_CONTable, ByRef I_T_DIM As RRX_DIMTable, ByRef I_T_DRILL As RRX_DRILLTable, ByRef I_T_FAC As RRX_FACTable, ByRef I_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef I_T_MEM As RRX_MEMTable, ByRef I_T_PRPTYS As RRX_PROPERTIESTable, ByRef I_T_VAR As RRX_VARTable, ByRef E_T_MSG As W3HTMLTable)
+    Public Sub RRXWS_SAVE_VIEW_CreateET(ByRef I_DESCRIPTION As String, ByRef I_OVERWRITE As String, ByRef I_VIEWID As String, ByRef I_VIEWIDGLOBAL As String, ByRef I_WBID As String, ByRef C_S_RETURN As BAPIRET2, ByRef E_SUBRC As Integer, ByRef I_T_ATR As RRX_ATRTable, ByRef I_T_CEL As RRX_CELTable, ByRef I_T_CON As RRX_CONTable, ByRef I_T_DIM As RRX_DIMTable, ByRef I_T_DRILL As RRX_DRILLTable, ByRef I_T_FAC As RRX_FACTable, ByRef I_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef I_T_MEM As RRX_MEMTable, ByRef I_T_PRPTYS As RRX_PROPERTIESTable, ByRef I_T_VAR As RRX_VARTable, ByRef E_T_MSG As W3HTMLTable) Implements IRRXWS.RRXWS_SAVE_VIEW_CreateET
         E_T_MSG = New W3HTMLTable
 
         Try
@@ -378,7 +378,7 @@ Public Class RRXWSrfc
     ''' Allocates the ten input tables as well as E_T_MSG, so a caller can build a complete save
     ''' request from empty tables.
     ''' </summary>
-    Public Sub RRXWS_SAVE_VIEW_CreateTables(ByRef I_T_ATR As RRX_ATRTable, ByRef I_T_CEL As RRX_CELTable, ByRef I_T_CON As RRX_CONTable, ByRef I_T_DIM As RRX_DIMTable, ByRef I_T_DRILL As RRX_DRILLTable, ByRef I_T_FAC As RRX_FACTable, ByRef I_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef I_T_MEM As RRX_MEMTable, ByRef I_T_PRPTYS As RRX_PROPERTIESTable, ByRef I_T_VAR As RRX_VARTable, ByRef E_T_MSG As W3HTMLTable)
+    Public Sub RRXWS_SAVE_VIEW_CreateTables(ByRef I_T_ATR As RRX_ATRTable, ByRef I_T_CEL As RRX_CELTable, ByRef I_T_CON As RRX_CONTable, ByRef I_T_DIM As RRX_DIMTable, ByRef I_T_DRILL As RRX_DRILLTable, ByRef I_T_FAC As RRX_FACTable, ByRef I_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef I_T_MEM As RRX_MEMTable, ByRef I_T_PRPTYS As RRX_PROPERTIESTable, ByRef I_T_VAR As RRX_VARTable, ByRef E_T_MSG As W3HTMLTable) Implements IRRXWS.RRXWS_SAVE_VIEW_CreateTables
         I_T_ATR = New RRX_ATRTable
         I_T_CEL = New RRX_CELTable
         I_T_CON = New RRX_CONTable
@@ -413,7 +413,7 @@ Public Class RRXWSrfc
     ''' Allocates nothing: both tables are inputs and C_S_RETURN is a structure, so this does the
     ''' same as RRXWS_SAVE_ITEM.
     ''' </summary>
-    Public Sub RRXWS_SAVE_ITEM_CreateET(ByRef I_ITEMID As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef C_S_RETURN As BAPIRET2, ByRef I_T_CUSTOM_ATR As BAPICONTENTable, ByRef I_T_NAMED_ATR As RRXWS_RENDER_ATRTable)
+    Public Sub RRXWS_SAVE_ITEM_CreateET(ByRef I_ITEMID As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef C_S_RETURN As BAPIRET2, ByRef I_T_CUSTOM_ATR As BAPICONTENTable, ByRef I_T_NAMED_ATR As RRXWS_RENDER_ATRTable) Implements IRRXWS.RRXWS_SAVE_ITEM_CreateET
 
         Try
 
@@ -427,7 +427,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_SAVE_ITEM_CreateTables(ByRef I_T_CUSTOM_ATR As BAPICONTENTable, ByRef I_T_NAMED_ATR As RRXWS_RENDER_ATRTable)
+    Public Sub RRXWS_SAVE_ITEM_CreateTables(ByRef I_T_CUSTOM_ATR As BAPICONTENTable, ByRef I_T_NAMED_ATR As RRXWS_RENDER_ATRTable) Implements IRRXWS.RRXWS_SAVE_ITEM_CreateTables
         I_T_CUSTOM_ATR = New BAPICONTENTable
         I_T_NAMED_ATR = New RRXWS_RENDER_ATRTable
     End Sub
@@ -458,7 +458,7 @@ Public Class RRXWSrfc
     ''' I_PARAMMETADATA and I_T_PARAMS are not allocated, so the caller must supply them. Only the
     ''' three output tables are replaced.
     ''' </summary>
-    Public Sub RRXWS_WEBPUBGETVH_CreateET(ByRef I_CONTEXTXML As String, ByRef I_OBJECTXML As String, ByRef I_PARAMMETADATA As RSZWMD_X_ITEMPARAM, ByRef I_PARAMXPATH As String, ByRef I_TMPLID As String, ByRef E_MESSAGES As String, ByRef E_RESULT As String, ByRef E_SUBRC As Integer, ByRef I_T_PARAMS As RSWEBPUB_T_PARAMETER, ByRef E_T_CHAVT As RSWEBPUB_T_ATR_F4, ByRef E_T_HTML As RRXW3THTML, ByRef E_T_MESSAGE As BICS_PROV_T_MESSAGE, ByRef E_MAX_MESSAGE_TYPE As String)
+    Public Sub RRXWS_WEBPUBGETVH_CreateET(ByRef I_CONTEXTXML As String, ByRef I_OBJECTXML As String, ByRef I_PARAMMETADATA As RSZWMD_X_ITEMPARAM, ByRef I_PARAMXPATH As String, ByRef I_TMPLID As String, ByRef E_MESSAGES As String, ByRef E_RESULT As String, ByRef E_SUBRC As Integer, ByRef I_T_PARAMS As RSWEBPUB_T_PARAMETER, ByRef E_T_CHAVT As RSWEBPUB_T_ATR_F4, ByRef E_T_HTML As RRXW3THTML, ByRef E_T_MESSAGE As BICS_PROV_T_MESSAGE, ByRef E_MAX_MESSAGE_TYPE As String) Implements IRRXWS.RRXWS_WEBPUBGETVH_CreateET
         E_T_CHAVT = New RSWEBPUB_T_ATR_F4
         E_T_HTML = New RRXW3THTML
         E_T_MESSAGE = New BICS_PROV_T_MESSAGE
@@ -475,7 +475,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_WEBPUBGETVH_CreateTables(ByRef I_T_PARAMS As RSWEBPUB_T_PARAMETER, ByRef E_T_CHAVT As RSWEBPUB_T_ATR_F4, ByRef E_T_HTML As RRXW3THTML, ByRef E_T_MESSAGE As BICS_PROV_T_MESSAGE)
+    Public Sub RRXWS_WEBPUBGETVH_CreateTables(ByRef I_T_PARAMS As RSWEBPUB_T_PARAMETER, ByRef E_T_CHAVT As RSWEBPUB_T_ATR_F4, ByRef E_T_HTML As RRXW3THTML, ByRef E_T_MESSAGE As BICS_PROV_T_MESSAGE) Implements IRRXWS.RRXWS_WEBPUBGETVH_CreateTables
         I_T_PARAMS = New RSWEBPUB_T_PARAMETER
         E_T_CHAVT = New RSWEBPUB_T_ATR_F4
         E_T_HTML = New RRXW3THTML
@@ -503,7 +503,7 @@ Public Class RRXWSrfc
     ''' All nine output tables are replaced, so any data the caller passed in them is lost before
     ''' the load.
     ''' </summary>
-    Public Sub RRXWS_LOAD_VIEW_CreateET(ByRef I_OBJVERS As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef C_S_RETURN As BAPIRET2, ByRef E_T_ATR As RRX_ATRTable, ByRef E_T_CEL As RRX_CELTable, ByRef E_T_CON As RRX_CONTable, ByRef E_T_DIM As RRX_DIMTable, ByRef E_T_FAC As RRX_FACTable, ByRef E_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef E_T_MEM As RRX_MEMTable, ByRef E_T_PRPTYS As RRX_PROPERTIESTable, ByRef E_T_VAR As RRX_VARTable)
+    Public Sub RRXWS_LOAD_VIEW_CreateET(ByRef I_OBJVERS As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef C_S_RETURN As BAPIRET2, ByRef E_T_ATR As RRX_ATRTable, ByRef E_T_CEL As RRX_CELTable, ByRef E_T_CON As RRX_CONTable, ByRef E_T_DIM As RRX_DIMTable, ByRef E_T_FAC As RRX_FACTable, ByRef E_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef E_T_MEM As RRX_MEMTable, ByRef E_T_PRPTYS As RRX_PROPERTIESTable, ByRef E_T_VAR As RRX_VARTable) Implements IRRXWS.RRXWS_LOAD_VIEW_CreateET
         E_T_ATR = New RRX_ATRTable
         E_T_CEL = New RRX_CELTable
         E_T_CON = New RRX_CONTable
@@ -526,7 +526,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_LOAD_VIEW_CreateTables(ByRef E_T_ATR As RRX_ATRTable, ByRef E_T_CEL As RRX_CELTable, ByRef E_T_CON As RRX_CONTable, ByRef E_T_DIM As RRX_DIMTable, ByRef E_T_FAC As RRX_FACTable, ByRef E_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef E_T_MEM As RRX_MEMTable, ByRef E_T_PRPTYS As RRX_PROPERTIESTable, ByRef E_T_VAR As RRX_VARTable)
+    Public Sub RRXWS_LOAD_VIEW_CreateTables(ByRef E_T_ATR As RRX_ATRTable, ByRef E_T_CEL As RRX_CELTable, ByRef E_T_CON As RRX_CONTable, ByRef E_T_DIM As RRX_DIMTable, ByRef E_T_FAC As RRX_FACTable, ByRef E_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef E_T_MEM As RRX_MEMTable, ByRef E_T_PRPTYS As RRX_PROPERTIESTable, ByRef E_T_VAR As RRX_VARTable) Implements IRRXWS.RRXWS_LOAD_VIEW_CreateTables
         E_T_ATR = New RRX_ATRTable
         E_T_CEL = New RRX_CELTable
         E_T_CON = New RRX_CONTable
@@ -558,7 +558,7 @@ Public Class RRXWSrfc
     ''' <summary>
     ''' There is no table to allocate, so this does the same as RRXWS_PUBLISH_OBJECT.
     ''' </summary>
-    Public Sub RRXWS_PUBLISH_OBJECT_CreateET(ByRef I_EXTMODUL As String, ByRef I_ITSTYPE As String, ByRef I_MODULPOOL As String, ByRef I_SERVICE As String, ByRef I_THEME As String, ByRef E_RETURN As Integer)
+    Public Sub RRXWS_PUBLISH_OBJECT_CreateET(ByRef I_EXTMODUL As String, ByRef I_ITSTYPE As String, ByRef I_MODULPOOL As String, ByRef I_SERVICE As String, ByRef I_THEME As String, ByRef E_RETURN As Integer) Implements IRRXWS.RRXWS_PUBLISH_OBJECT_CreateET
 
         Try
 
@@ -574,7 +574,7 @@ Public Class RRXWSrfc
     ''' <summary>
     ''' Left empty because the function has no table parameters.
     ''' </summary>
-    Public Sub RRXWS_PUBLISH_OBJECT_CreateTables()
+    Public Sub RRXWS_PUBLISH_OBJECT_CreateTables() Implements IRRXWS.RRXWS_PUBLISH_OBJECT_CreateTables
     End Sub
 
 
@@ -597,7 +597,7 @@ Public Class RRXWSrfc
     ''' <summary>
     ''' All twenty output tables are allocated. E_FORCE_STATEFULL is a string and is left as passed.
     ''' </summary>
-    Public Sub RRXWS_GET_RENDERER_INPUT_FLAT_CreateET(ByRef I_ITEMID As String, ByRef I_PAGENO As String, ByRef E_FORCE_STATEFULL As String, ByRef E_T_ATR As RRX_ATRTable, ByRef E_T_ATTR_DATA_COLUMNS As RRX_ATTR_DATATable, ByRef E_T_ATTR_DATA_ROWS As RRX_ATTR_DATATable, ByRef E_T_AXIS_ATTRS As RRX_AXIS_ATTRSTable, ByRef E_T_AXIS_CHARS As RRX_AXIS_CHARSTable, ByRef E_T_AXIS_DATA_COLUMNS As RRX_AXIS_DATATable, ByRef E_T_AXIS_DATA_ROWS As RRX_AXIS_DATATable, ByRef E_T_AXIS_DATA_SLICER As RRX_AXIS_DATATable, ByRef E_T_AXIS_INFO As RRX_AXIS_INFOTable, ByRef E_T_CEL As RRX_CELTable, ByRef E_T_CELL_DATA As BAPI6111CDTable, ByRef E_T_CON As RRX_CONTable, ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_DIM As RRX_DIMTable, ByRef E_T_FAC As RRX_FACTable, ByRef E_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef E_T_MEM As RRX_MEMTable, ByRef E_T_NAMED_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_PRPTYS As RRX_PROPERTIESTable, ByRef E_T_VAR As RRX_VARTable)
+    Public Sub RRXWS_GET_RENDERER_INPUT_FLAT_CreateET(ByRef I_ITEMID As String, ByRef I_PAGENO As String, ByRef E_FORCE_STATEFULL As String, ByRef E_T_ATR As RRX_ATRTable, ByRef E_T_ATTR_DATA_COLUMNS As RRX_ATTR_DATATable, ByRef E_T_ATTR_DATA_ROWS As RRX_ATTR_DATATable, ByRef E_T_AXIS_ATTRS As RRX_AXIS_ATTRSTable, ByRef E_T_AXIS_CHARS As RRX_AXIS_CHARSTable, ByRef E_T_AXIS_DATA_COLUMNS As RRX_AXIS_DATATable, ByRef E_T_AXIS_DATA_ROWS As RRX_AXIS_DATATable, ByRef E_T_AXIS_DATA_SLICER As RRX_AXIS_DATATable, ByRef E_T_AXIS_INFO As RRX_AXIS_INFOTable, ByRef E_T_CEL As RRX_CELTable, ByRef E_T_CELL_DATA As BAPI6111CDTable, ByRef E_T_CON As RRX_CONTable, ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_DIM As RRX_DIMTable, ByRef E_T_FAC As RRX_FACTable, ByRef E_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef E_T_MEM As RRX_MEMTable, ByRef E_T_NAMED_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_PRPTYS As RRX_PROPERTIESTable, ByRef E_T_VAR As RRX_VARTable) Implements IRRXWS.RRXWS_GET_RENDERER_INPUT_FLAT_CreateET
         E_T_ATR = New RRX_ATRTable
         E_T_ATTR_DATA_COLUMNS = New RRX_ATTR_DATATable
         E_T_ATTR_DATA_ROWS = New RRX_ATTR_DATATable
@@ -631,7 +631,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_GET_RENDERER_INPUT_FLAT_CreateTables(ByRef E_T_ATR As RRX_ATRTable, ByRef E_T_ATTR_DATA_COLUMNS As RRX_ATTR_DATATable, ByRef E_T_ATTR_DATA_ROWS As RRX_ATTR_DATATable, ByRef E_T_AXIS_ATTRS As RRX_AXIS_ATTRSTable, ByRef E_T_AXIS_CHARS As RRX_AXIS_CHARSTable, ByRef E_T_AXIS_DATA_COLUMNS As RRX_AXIS_DATATable, ByRef E_T_AXIS_DATA_ROWS As RRX_AXIS_DATATable, ByRef E_T_AXIS_DATA_SLICER As RRX_AXIS_DATATable, ByRef E_T_AXIS_INFO As RRX_AXIS_INFOTable, ByRef E_T_CEL As RRX_CELTable, ByRef E_T_CELL_DATA As BAPI6111CDTable, ByRef E_T_CON As RRX_CONTable, ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_DIM As RRX_DIMTable, ByRef E_T_FAC As RRX_FACTable, ByRef E_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef E_T_MEM As RRX_MEMTable, ByRef E_T_NAMED_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_PRPTYS As RRX_PROPERTIESTable, ByRef E_T_VAR As RRX_VARTable)
+    Public Sub RRXWS_GET_RENDERER_INPUT_FLAT_CreateTables(ByRef E_T_ATR As RRX_ATRTable, ByRef E_T_ATTR_DATA_COLUMNS As RRX_ATTR_DATATable, ByRef E_T_ATTR_DATA_ROWS As RRX_ATTR_DATATable, ByRef E_T_AXIS_ATTRS As RRX_AXIS_ATTRSTable, ByRef E_T_AXIS_CHARS As RRX_AXIS_CHARSTable, ByRef E_T_AXIS_DATA_COLUMNS As RRX_AXIS_DATATable, ByRef E_T_AXIS_DATA_ROWS As RRX_AXIS_DATATable, ByRef E_T_AXIS_DATA_SLICER As RRX_AXIS_DATATable, ByRef E_T_AXIS_INFO As RRX_AXIS_INFOTable, ByRef E_T_CEL As RRX_CELTable, ByRef E_T_CELL_DATA As BAPI6111CDTable, ByRef E_T_CON As RRX_CONTable, ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_DIM As RRX_DIMTable, ByRef E_T_FAC As RRX_FACTable, ByRef E_T_HRY_TYPES As RRX_HRY_TYPESTable, ByRef E_T_MEM As RRX_MEMTable, ByRef E_T_NAMED_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_PRPTYS As RRX_PROPERTIESTable, ByRef E_T_VAR As RRX_VARTable) Implements IRRXWS.RRXWS_GET_RENDERER_INPUT_FLAT_CreateTables
         E_T_ATR = New RRX_ATRTable
         E_T_ATTR_DATA_COLUMNS = New RRX_ATTR_DATATable
         E_T_ATTR_DATA_ROWS = New RRX_ATTR_DATATable
@@ -674,7 +674,7 @@ Public Class RRXWSrfc
     ''' <summary>
     ''' I_T_FOLDER is the input and must be filled by the caller. Only E_T_VERSION is replaced.
     ''' </summary>
-    Public Sub RRXWS_MIME_EXPORT_CreateET(ByRef E_SUBRC As Integer, ByRef I_T_FOLDER As RSZ_PUBL_MIME_EXPORTTable, ByRef E_T_VERSION As RSZ_PUBL_MIME_VERSIONTable)
+    Public Sub RRXWS_MIME_EXPORT_CreateET(ByRef E_SUBRC As Integer, ByRef I_T_FOLDER As RSZ_PUBL_MIME_EXPORTTable, ByRef E_T_VERSION As RSZ_PUBL_MIME_VERSIONTable) Implements IRRXWS.RRXWS_MIME_EXPORT_CreateET
         E_T_VERSION = New RSZ_PUBL_MIME_VERSIONTable
 
         Try
@@ -689,7 +689,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_MIME_EXPORT_CreateTables(ByRef I_T_FOLDER As RSZ_PUBL_MIME_EXPORTTable, ByRef E_T_VERSION As RSZ_PUBL_MIME_VERSIONTable)
+    Public Sub RRXWS_MIME_EXPORT_CreateTables(ByRef I_T_FOLDER As RSZ_PUBL_MIME_EXPORTTable, ByRef E_T_VERSION As RSZ_PUBL_MIME_VERSIONTable) Implements IRRXWS.RRXWS_MIME_EXPORT_CreateTables
         I_T_FOLDER = New RSZ_PUBL_MIME_EXPORTTable
         E_T_VERSION = New RSZ_PUBL_MIME_VERSIONTable
     End Sub
@@ -710,7 +710,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_SAVE_ITEM_I_CreateET(ByRef I_ITEMID As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef I_T_CUSTOM_ATR As BAPICONTENTable, ByRef I_T_NAMED_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_RETURN As BAPIRET2Table)
+    Public Sub RRXWS_SAVE_ITEM_I_CreateET(ByRef I_ITEMID As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef I_T_CUSTOM_ATR As BAPICONTENTable, ByRef I_T_NAMED_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_RETURN As BAPIRET2Table) Implements IRRXWS.RRXWS_SAVE_ITEM_I_CreateET
         ' Only E_T_RETURN is allocated. The custom and named attribute tables carry the item being
         ' saved.
         E_T_RETURN = New BAPIRET2Table
@@ -731,7 +731,7 @@ Public Class RRXWSrfc
     ''' Also allocates the two input tables, so the caller can fill them before calling
     ''' RRXWS_SAVE_ITEM_I.
     ''' </summary>
-    Public Sub RRXWS_SAVE_ITEM_I_CreateTables(ByRef I_T_CUSTOM_ATR As BAPICONTENTable, ByRef I_T_NAMED_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_RETURN As BAPIRET2Table)
+    Public Sub RRXWS_SAVE_ITEM_I_CreateTables(ByRef I_T_CUSTOM_ATR As BAPICONTENTable, ByRef I_T_NAMED_ATR As RRXWS_RENDER_ATRTable, ByRef E_T_RETURN As BAPIRET2Table) Implements IRRXWS.RRXWS_SAVE_ITEM_I_CreateTables
         I_T_CUSTOM_ATR = New BAPICONTENTable
         I_T_NAMED_ATR = New RRXWS_RENDER_ATRTable
         E_T_RETURN = New BAPIRET2Table
@@ -760,7 +760,7 @@ Public Class RRXWSrfc
     ''' <summary>
     ''' E_RETURN is a structure and is not allocated. Only the three tables are replaced.
     ''' </summary>
-    Public Sub RRXWS_RENDERER_GET_CreateET(ByRef I_PUBLISHER As String, ByRef E_RETURN As BAPIRET2, ByRef E_T_ATTRIBUTE As RRXWS_ATTRIBUTETable, ByRef E_T_ATTR_DEP As RRXWS_RENDERER_DEPTable, ByRef E_T_RENDERER As RRXWS_RENDERERTable)
+    Public Sub RRXWS_RENDERER_GET_CreateET(ByRef I_PUBLISHER As String, ByRef E_RETURN As BAPIRET2, ByRef E_T_ATTRIBUTE As RRXWS_ATTRIBUTETable, ByRef E_T_ATTR_DEP As RRXWS_RENDERER_DEPTable, ByRef E_T_RENDERER As RRXWS_RENDERERTable) Implements IRRXWS.RRXWS_RENDERER_GET_CreateET
         E_T_ATTRIBUTE = New RRXWS_ATTRIBUTETable
         E_T_ATTR_DEP = New RRXWS_RENDERER_DEPTable
         E_T_RENDERER = New RRXWS_RENDERERTable
@@ -777,7 +777,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_RENDERER_GET_CreateTables(ByRef E_T_ATTRIBUTE As RRXWS_ATTRIBUTETable, ByRef E_T_ATTR_DEP As RRXWS_RENDERER_DEPTable, ByRef E_T_RENDERER As RRXWS_RENDERERTable)
+    Public Sub RRXWS_RENDERER_GET_CreateTables(ByRef E_T_ATTRIBUTE As RRXWS_ATTRIBUTETable, ByRef E_T_ATTR_DEP As RRXWS_RENDERER_DEPTable, ByRef E_T_RENDERER As RRXWS_RENDERERTable) Implements IRRXWS.RRXWS_RENDERER_GET_CreateTables
         E_T_ATTRIBUTE = New RRXWS_ATTRIBUTETable
         E_T_ATTR_DEP = New RRXWS_RENDERER_DEPTable
         E_T_RENDERER = New RRXWS_RENDERERTable
@@ -803,7 +803,7 @@ Public Class RRXWSrfc
     ''' <summary>
     ''' Both output tables are replaced before the call. C_S_RETURN stays as the caller passed it.
     ''' </summary>
-    Public Sub RRXWS_LOAD_ITEM_CreateET(ByRef I_ITEMID As String, ByRef I_OBJVERS As String, ByRef I_PUBLISHER As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef C_S_RETURN As BAPIRET2, ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_RENDER_ATR As RRXWS_RENDER_ATRTable)
+    Public Sub RRXWS_LOAD_ITEM_CreateET(ByRef I_ITEMID As String, ByRef I_OBJVERS As String, ByRef I_PUBLISHER As String, ByRef I_VIEWID As String, ByRef I_WBID As String, ByRef C_S_RETURN As BAPIRET2, ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_RENDER_ATR As RRXWS_RENDER_ATRTable) Implements IRRXWS.RRXWS_LOAD_ITEM_CreateET
         E_T_CUSTOM_ATR = New BAPICONTENTable
         E_T_RENDER_ATR = New RRXWS_RENDER_ATRTable
 
@@ -819,7 +819,7 @@ Public Class RRXWSrfc
 
 
 
-    Public Sub RRXWS_LOAD_ITEM_CreateTables(ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_RENDER_ATR As RRXWS_RENDER_ATRTable)
+    Public Sub RRXWS_LOAD_ITEM_CreateTables(ByRef E_T_CUSTOM_ATR As BAPICONTENTable, ByRef E_T_RENDER_ATR As RRXWS_RENDER_ATRTable) Implements IRRXWS.RRXWS_LOAD_ITEM_CreateTables
         E_T_CUSTOM_ATR = New BAPICONTENTable
         E_T_RENDER_ATR = New RRXWS_RENDER_ATRTable
     End Sub

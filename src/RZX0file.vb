@@ -46,7 +46,7 @@ Public Class RZX0file
     ''' Loads the operator tree from the E_T_OPERATOR file and hands the table to
     ''' BExCompatibility.OperatorTable.
     ''' </summary>
-    Public Sub SimulateQueryDesignerInit() Implements IRZX0.SimulateQueryDesignerInit
+    Public Sub SimulateQueryDesignerInit()
         'Data for OperatorTable in File scenario
         Dim lTree As New RZX0.RSZ_X_TREECONTENTTable
         com.sap.bi.et.Communication.BExCompatibility.OperatorTable = lTree

@@ -29,7 +29,7 @@ Public Class RZX0gui
     ''' The table lives only in a local variable, so nothing created here outlasts the call, and
     ''' callers see no state change.
     ''' </summary>
-    Public Sub InitPrepare()
+    Public Sub InitPrepare() Implements IRZX0.InitPrepare
 
         Dim iParams As RSZ_X_CTG_IPARAMSTable
 

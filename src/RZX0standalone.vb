@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class RZX0standalone
     Implements IRZX0
-    Sub InitPrepare()
+    Sub InitPrepare() Implements IRZX0.InitPrepare
         Dim tmp As RZX0.RSZ_X_IOBJ_CMPTable
         tmp.Clear()
     End Sub

@@ -66,7 +66,7 @@ End Property
 ''' members of eTgt are left as they were. The target is changed in place, so both arguments
 ''' must be non-Nothing.
 ''' </summary>
-Public Sub CopyContent_RSZW_BLOBINFO(ByVal iSrc As RSZW_BLOBINFO, ByVal eTgt As RSZW_BLOBINFO) 
+Public Sub CopyContent_RSZW_BLOBINFO(ByVal iSrc As RSZW_BLOBINFO, ByVal eTgt As RSZW_BLOBINFO) Implements IRZX2.CopyContent_RSZW_BLOBINFO
 eTgt.BLOBID = iSrc.BLOBID			' Einzelfeld: BLOBID
 eTgt.BLOBLEN = iSrc.BLOBLEN			' Einzelfeld: BLOBLEN
 eTgt.CHARTTYPE = iSrc.CHARTTYPE			' Einzelfeld: CHARTTYPE
@@ -78,7 +78,7 @@ End Sub
 ''' <summary>
 ''' Copies only LINE into an existing target row, which must not be Nothing.
 ''' </summary>
-Public Sub CopyContent_RSZW_BLOBDATA(ByVal iSrc As RSZW_BLOBDATA, ByVal eTgt As RSZW_BLOBDATA) 
+Public Sub CopyContent_RSZW_BLOBDATA(ByVal iSrc As RSZW_BLOBDATA, ByVal eTgt As RSZW_BLOBDATA) Implements IRZX2.CopyContent_RSZW_BLOBDATA
 eTgt.LINE = iSrc.LINE			' Einzelfeld: LINE
 End Sub
 
