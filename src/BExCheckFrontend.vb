@@ -190,16 +190,16 @@ Public Class BExCheckFrontend
         Try
             ' Only FileNotFoundException is handled below. Any other exception leaves this method,
             ' stops CheckBI before the remaining rows, and the table is never sent.
-            strFileVersion = FileVersionInfo.GetVersionInfo(strFilePath & "\\" & strFileName).FileVersion
+            strFileVersion = FileVersionInfo.GetVersionInfo(strFilePath & "\" & strFileName).FileVersion
             If strFileVersion Is Nothing Then
-                Dim lFileInfo As New FileInfo(strFilePath & "\\" & strFileName)
+                Dim lFileInfo As New FileInfo(strFilePath & "\" & strFileName)
                 ' A file without a version resource reports its length as its version: a
                 ' 40960-byte file gets FILEVERSION "40960".
                 strFileVersion = lFileInfo.Length.ToString
                 strFileSize = lFileInfo.Length.ToString
                 strFileDate = lFileInfo.CreationTime.ToString
             Else
-                Dim lFileInfo As New FileInfo(strFilePath & "\\" & strFileName)
+                Dim lFileInfo As New FileInfo(strFilePath & "\" & strFileName)
                 strFileSize = lFileInfo.Length.ToString
                 strFileDate = lFileInfo.CreationTime.ToString
             End If

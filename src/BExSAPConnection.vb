@@ -1079,7 +1079,7 @@ Public Class BExSAPConnection
     ''' children for deserialization.
     ''' </summary>
     <Xml.Serialization.XmlRoot("OUTPUT")> _
-    Private Structure GetDebugLevelReturnType
+    Public Structure GetDebugLevelReturnType
         Public user_setting As String
         Public current_probclass As String
     End Structure

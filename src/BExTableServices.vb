@@ -622,7 +622,7 @@ Label_End:
         End If
 
         '' get DataSet
-        cDT = iTable.ToDataSet().Tables(0)
+        cDT = iTable.ToDataSet().Tables(0).Copy()
 
         cDT.Namespace = String.Empty
         ' The table element is renamed to the ABAP structure name so that TableFromXML can find it

@@ -761,7 +761,7 @@ Public Class CommunicationFactory
       'check frontend and backend version
       Dim lBExCheckFrontend As New BExCheckFrontend
       lBExCheckFrontend.CheckFrontend(SAPConnection)
-
+      Return True
     End If
 
   End Function
@@ -1079,7 +1079,7 @@ Public Class CommunicationFactory
   ''' </history>
   Public Shared ReadOnly Property RSBOLAP_BICS() As IRSBOLAP_BICS
     Get
-      If psRSBOLAP_BICS_CONSUMER Is Nothing OrElse Not psRSBOLAP_BICS_CONSUMER.SAPConnection Is psConnection Then
+      If psRSBOLAP_BICS Is Nothing OrElse Not psRSBOLAP_BICS.SAPConnection Is psConnection Then
         Select Case psCommunicationMethod
           Case BExCommunicationMethod.File
             Throw New ExceptionMethodNotSupported("File", "RSBOLAP_BICS_CONSUMER")

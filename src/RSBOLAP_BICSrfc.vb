@@ -41,11 +41,6 @@ Friend Class RSBOLAP_BICSrfc
     Public Shared Sub Prepare()
     End Sub
     Public Sub RSBOLAP_BICS_GET_OLAP_STATISTI(ByVal etMessage As BICS_PROV_MESSAGETable, ByVal etDataManager As RSDDSTATDMTable, ByVal etOlap As RSSTA_S_STATOLAPTable) Implements IRSBOLAP_BICS.RSBOLAP_BICS_GET_OLAP_STATISTI
-        ' The three tables are always new empty tables, whatever the caller passes in.
-        etMessage = New BICS_PROV_MESSAGETable
-        etDataManager = New RSDDSTATDMTable
-        etOlap = New RSSTA_S_STATOLAPTable
-
         Try
             ' The fourth argument is always sent as Nothing.
             pFUGR.RSBOLAP_BICS_GET_OLAP_STATISTI(etDataManager, etMessage, etOlap, Nothing)

@@ -185,6 +185,8 @@ Public Class RZX0file
 
         etCobPro = New RZX0.RSZ_X_COBPROTable
         etIObjCmp = New RZX0.RSZ_X_IOBJ_CMPTable
+        BExTableServices.TableFromFile(FileIsXML, DefaultPath, "E_T_COB_PRO", "RSZ_X_COBPRO", lCobPro, GetType(com.sap.bi.et.Communication.RZX0.RSZ_X_COBPRO))
+        BExTableServices.TableFromFile(FileIsXML, DefaultPath, "E_T_IOBJ_CMP", "RSZ_X_IOBJ_CMP", lIObjCmp, GetType(com.sap.bi.et.Communication.RZX0.RSZ_X_IOBJ_CMP))
 
         Dim lCobProIndex As Hashtable = BExTableServices.CreateHashIndex("IOBJNM", lCobPro, GetType(com.sap.bi.et.Communication.RZX0.RSZ_X_COBPRO))
         ' A Hashtable lookup of a missing key returns Nothing rather than throwing, which the

@@ -51,4 +51,21 @@ Friend Module TestBackend
         Return CommunicationFactory.LogOnFromVBA(False, User, iPassword, "BWT", "localhost", 0, "001", "EN", "", "")
     End Function
 
+    ''' <summary>A table of iRows blank rows.</summary>
+    Friend Function Make(Of T As {BExTable, New})(ByVal iRows As Integer) As T
+        Dim lTable As New T
+        For i As Integer = 1 To iRows
+            DirectCast(lTable, IList).Add(Activator.CreateInstance(lTable.ItemType))
+        Next
+        Return lTable
+    End Function
+
+    ''' <summary>Asserts the scalar parameters the back end received, given as name, value, name, value ...</summary>
+    Friend Sub AssertSent(ByVal iFunction As String, ByVal ParamArray iNamesAndValues() As String)
+        Dim lSent As XElement = Received(iFunction)
+        For i As Integer = 0 To iNamesAndValues.Length - 1 Step 2
+            Assert.Equal(iNamesAndValues(i) & "=" & iNamesAndValues(i + 1), iNamesAndValues(i) & "=" & CStr(lSent.Element(iNamesAndValues(i))))
+        Next
+    End Sub
+
 End Module
