@@ -81,7 +81,7 @@ Public Class BExTableServices
 
         ' Every element must be a DictionaryEntry, or the loop throws InvalidCastException.
         For Each de In iCollection
-            cTables.Add(de.GetType().Name, de)
+            cTables.Add(de.Key, de.Value)
         Next
 
         Table2HTML = ""
@@ -886,7 +886,7 @@ Label_End:
 
                 Dim bEmpty As Boolean = True
                 For Each cStructure In ctTable
-                    If cProperties(1).GetValue(cStructure, Nothing).ToString <> "" Then
+                    If cProperties(0).GetValue(cStructure, Nothing).ToString <> "" Then
                         bEmpty = False
                         Exit For
                     End If

@@ -41,6 +41,24 @@ Public Class TableServicesTests
         Dim lReadSingle As New RSZ_X_ELTDIRTable
         BExTableServices.TableFromXML(lFolder, "EltDir", "RSZ_X_ELTDIR", lReadSingle, GetType(RSZ_X_ELTDIR))
         Assert.Equal({"E1", "E2"}, lReadSingle.Cast(Of RSZ_X_ELTDIR).Select(Function(r) r.ELTUID))
+
+        ' One row of a one-field type stays; a blank one is dropped.
+        File.WriteAllText(Path.Combine(lFolder, "C_T_CALC.txt"), "=*-*-*-*=" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "1" & vbCrLf & "RSZ_X_CALC" & vbCrLf & vbCrLf & "ELTUID" & vbCrLf & "CALC1" & vbCrLf)
+        Dim lCalc As New RSZ_X_CALCTable
+        BExTableServices.TableFromTXT(lFolder, "C_T_CALC", lCalc, GetType(RSZ_X_CALC))
+        Assert.Equal("CALC1", lCalc.Cast(Of RSZ_X_CALC).Single().ELTUID)
+        File.WriteAllText(Path.Combine(lFolder, "C_T_CALC.txt"), "=*-*-*-*=" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "1" & vbCrLf & "RSZ_X_CALC" & vbCrLf & vbCrLf & "ELTUID" & vbCrLf & vbCrLf)
+        BExTableServices.TableFromTXT(lFolder, "C_T_CALC", lCalc, GetType(RSZ_X_CALC))
+        Assert.Empty(lCalc)
+
+        ' A collection of tables: each under its own name, with its rows.
+        Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "bw"))
+        Dim lPage As String = File.ReadAllText(BExTableServices.Table2HTML(New ArrayList From {
+            New DictionaryEntry("EltDirTable", lEltDir), New DictionaryEntry("XRefTable", lXRef)}))
+        Assert.Contains("EltDirTable", lPage)
+        Assert.Contains("XRefTable", lPage)
+        Assert.Contains("REP", lPage)
+        Assert.Contains("S2", lPage)
         Directory.Delete(lFolder, True)
     End Sub
 
