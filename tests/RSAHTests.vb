@@ -22,11 +22,12 @@ Public Class RSAHTests
 
         Dim lVariables As RRX_VARTable = Nothing
         lRSAH.RSAH_LAUNCH_EXCEL_CreateTables(lVariables)
-        lVariables.Add(New RRX_VAR)
+        lVariables.Add(New RRX_VAR With {.VNAM = "0P_FYEAR", .LOW = "2024"})
         lVariables.Add(New RRX_VAR)
         lRSAH.RSAH_LAUNCH_EXCEL("GEN1", "A", "WB1", lVariables)
         AssertSent("RSAH_LAUNCH_EXCEL", "I_GENUNIID", "GEN1", "I_NEW_SESSION", "X", "I_OBJVERS", "A", "I_WORKBOOKID", "WB1")
         Assert.Equal(2, TestBackend.Received("RSAH_LAUNCH_EXCEL").Element("I_T_VAR").Elements("item").Count())
+        Assert.Equal("2024", TestBackend.Received("RSAH_LAUNCH_EXCEL").Element("I_T_VAR").Element("item").Element("LOW").Value)
 
         lRSAH.RSAH_LAUNCH_TRANSACTION_MASTER("RSA1")
         AssertSent("RSAH_LAUNCH_TRANSACTION_MASTER", "TRANSACTION", "RSA1")
@@ -50,6 +51,7 @@ Public Class RSAHTests
         AssertSent("RSAH_DISPLAY_REPORT_F4", "I_TITLE", "Choose a report")
         Assert.Equal(4, lSubrc)
         Assert.Equal(2, lReports.Count)
+        Assert.Equal("ZQ_SALES", lReports(1).LINE)
     End Sub
 
     <Fact>

@@ -23,7 +23,7 @@ Public Class UrlTests
     Public Sub ConstructUrls_AskRswadUrlGetPerAction()
         TestBackend.UseData("Urls")
         Assert.True(TestBackend.LogOn())
-        TestBackend.Reply(cUrlGet, "<REPLY><E_URL>http://bw/start?q=1</E_URL><E_SUBRC>4</E_SUBRC><E_MAX_MESSAGE_TYPE>W</E_MAX_MESSAGE_TYPE></REPLY>")
+        TestBackend.Reply(cUrlGet, "<REPLY><E_URL>http://bw/start?q=1</E_URL><E_SUBRC>4</E_SUBRC><E_MAX_MESSAGE_TYPE>W</E_MAX_MESSAGE_TYPE><E_T_MESSAGE><item><MSGTY>W</MSGTY><MESSAGE>Variables ignored</MESSAGE></item></E_T_MESSAGE></REPLY>")
         Dim lSubrc As Integer
         Dim lMaxType As String = ""
         Dim lMessages As RSWAD.BICS_PROV_T_MESSAGE = Nothing
@@ -32,7 +32,7 @@ Public Class UrlTests
         Assert.Equal("CONSTRUCT_START_URL|ELEM|ZQ1|var=1||", SentUrlRequest())
         Assert.Equal(4, lSubrc)
         Assert.Equal("W", lMaxType)
-        Assert.NotNull(lMessages)
+        Assert.Equal("Variables ignored", lMessages(0).MESSAGE)
         Assert.Null(lException)
         Assert.Equal("http://bw/start?q=1", BExURLServices.ConstructBroadCastStartURL(BExObjectType.Workbook, "WB1", "&b=2"))
         Assert.Equal("CONSTRUCT_BROADCAST_START_URL|XLWB|WB1|&b=2|BROADCASTER_START|", SentUrlRequest())

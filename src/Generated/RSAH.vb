@@ -71,6 +71,12 @@ Namespace RSAH
     End Class
 
     Public Class RRX_VAR
+        Public Property VNAM As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property SIGN As String = ""
+        Public Property OPT As String = ""
+        Public Property LOW As String = ""
+        Public Property HIGH As String = ""
     End Class
 
     Public Class RRX_VARTable
@@ -78,6 +84,7 @@ Namespace RSAH
     End Class
 
     Public Class W3HTML
+        Public Property LINE As String = ""
     End Class
 
     Public Class W3HTMLTable

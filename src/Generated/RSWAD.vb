@@ -204,6 +204,10 @@ Namespace RSWAD
     End Class
 
     Public Class BICS_PROV_S_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BICS_PROV_T_MESSAGE
@@ -211,6 +215,9 @@ Namespace RSWAD
     End Class
 
     Public Class RSZW_X_TEXT
+        Public Property TEXTID As String = ""
+        Public Property LANGU As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSZW_X_TEXTTable
@@ -218,6 +225,9 @@ Namespace RSWAD
     End Class
 
     Public Class RSZW_X_TEXTRESOURCE
+        Public Property RESOURCEID As String = ""
+        Public Property TEXTID As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSZW_X_TEXTRESOURCETable
@@ -225,6 +235,7 @@ Namespace RSWAD
     End Class
 
     Public Class RSZW_BLOBDATA
+        Public Property LINE As String = ""
     End Class
 
     Public Class RSZW_T_BLOBDATA
@@ -232,6 +243,10 @@ Namespace RSWAD
     End Class
 
     Public Class RSZWMD_X_MIME
+        Public Property FILENAME As String = ""
+        Public Property FILEPATH As String = ""
+        Public Property MIMETYPE As String = ""
+        Public Property FILESIZE As String = ""
     End Class
 
     Public Class RSZWMD_TX_MIME
@@ -239,9 +254,14 @@ Namespace RSWAD
     End Class
 
     Public Class RSZWMD_X_ITEMPARAM
+        Public Property ITEMID As String = ""
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSWEBPUB_S_PARAMETER
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSWEBPUB_T_PARAMETER
@@ -249,6 +269,9 @@ Namespace RSWAD
     End Class
 
     Public Class RSWEBPUB_S_ATR_F4
+        Public Property ATTRINM As String = ""
+        Public Property KEY As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSWEBPUB_T_ATR_F4
@@ -256,6 +279,7 @@ Namespace RSWAD
     End Class
 
     Public Class W3HTML
+        Public Property LINE As String = ""
     End Class
 
     Public Class RRXW3THTML
@@ -263,6 +287,7 @@ Namespace RSWAD
     End Class
 
     Public Class TBL4096
+        Public Property LINE As String = ""
     End Class
 
     Public Class TBL4096Table
@@ -270,6 +295,8 @@ Namespace RSWAD
     End Class
 
     Public Class RRXW1_FIXVAL
+        Public Property KEY As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRXW1_FIXVALTable
@@ -277,6 +304,10 @@ Namespace RSWAD
     End Class
 
     Public Class BAPIRET2
+        Public Property TYPE As String = ""
+        Public Property ID As String = ""
+        Public Property NUMBER As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BAPIRET2Table
@@ -284,6 +315,10 @@ Namespace RSWAD
     End Class
 
     Public Class RSBEXTR_S_TLOGO_TRANS
+        Public Property TLOGO As String = ""
+        Public Property OBJNM As String = ""
+        Public Property DEVCLASS As String = ""
+        Public Property TRKORR As String = ""
     End Class
 
     Public Class RSBEXTR_T_TLOGO_TRANS
