@@ -55,19 +55,20 @@ Public Class CommandInterfaceTests
         Dim lOutput As String = Nothing
         Dim lMessages As BICS_PROV_T_MESSAGE = Nothing
         Dim lStatistics As New RSSTA_S_EVENTINPUTTable
-        lStatistics.Add(New RSSTA_S_EVENTINPUT)
+        lStatistics.Add(New RSSTA_S_EVENTINPUT With {.EVENTID = "E1"})
         mEvents.Clear()
 
         CommunicationFactory.RSR_XLS_RFC.RSR_NET_INTERFACE(lInput, lOutput, lRaw, lMessages, lStatistics)
 
         Assert.Equal("<RESULT>done</RESULT>", lOutput)
         Assert.Equal(2, lMessages.Count)
+        Assert.Equal({"I", "RSR", "001", "W"}, {lMessages(0).MSGTY, lMessages(0).MSGID, lMessages(0).MSGNO, lMessages(1).MSGTY})
         Assert.Empty(lStatistics)
         Assert.Equal(3000, lRaw.Length)
         Assert.Equal({"+Rsr_Net_Interface", "-Rsr_Net_Interface"}, mEvents)
         Dim lReceived As XElement = TestBackend.Received("RSR_NET_INTERFACE.TEST_CMD")
         Assert.Equal(lInput, lReceived.Element("I_INPUT").Value)
-        Assert.Single(lReceived.Element("I_T_STATISTIC_INFO").Elements("item"))
+        Assert.Equal("E1", lReceived.Element("I_T_STATISTIC_INFO").Elements("item").Single().Element("EVENTID").Value)
         Assert.Null(lReceived.Element("I_T_RAW"))
         ' 3000 bytes travel as two 2886-byte rows, the second zero-padded.
         Dim lSent As List(Of Byte()) = Column(lReceived.Element("C_T_BINARY"))
@@ -144,6 +145,7 @@ Public Class CommandInterfaceTests
         lRfc.RSR_NET_RESULTSET_GET("APP1", "DP1", lMaxX, lMaxY, lEditable, lGrid, lRanges, lSymbols, lText, lTextSymbols, lMessages)
         Assert.Equal({3, 4, 1}, {lMaxX, lMaxY, lEditable})
         Assert.Equal({5, 1, 2, 3, 4, 6}, {lGrid.Count, lRanges.Count, lSymbols.Count, lText.Count, lTextSymbols.Count, lMessages.Count})
+        Assert.Equal({"Revenue", "RESULT", "COLLAPSE", "Sales", "DEMO", "m6"}, {lGrid(0).VALUE, lRanges(0).NAME, lSymbols(1).SYMBOL, lText(0).TEXT, lTextSymbols(0).TEXT, lMessages(5).MESSAGE})
         Dim lReceived As XElement = TestBackend.Received("RSR_NET_RESULTSET_GET")
         Assert.Equal("DP1", lReceived.Element("I_DATA_PROVIDER_NAME").Value)
 
@@ -156,11 +158,12 @@ Public Class CommandInterfaceTests
         lRfc.RSR_NET_RESULTSET_GET_S("APP2", "DP2", True, lMaxX, lMaxY, lEditable, lCha, lChavl, lData, lError, lFormat, lRanges, lSymbols, lText, lTextSymbols, lDelta, lMessages, Nothing)
         Assert.Equal({5, 6, 1}, {lMaxX, lMaxY, lEditable})
         Assert.Equal({1, 2, 1, 2, 1, 2, 1, 2, 1, 2}, {lCha.Count, lChavl.Count, lData.Count, lError.Count, lFormat.Count, lRanges.Count, lSymbols.Count, lText.Count, lTextSymbols.Count, lDelta.Count})
+        Assert.Equal({"Material", "M01", "1.250", "Overflow", "0.000", "R2", "EXPAND", "b", "&DATE&", "8"}, {lCha(0).TXTLG, lChavl(0).CHAVL, lData(0).VALUE, lError(1).MESSAGE, lFormat(0).FORMAT, lRanges(1).NAME, lSymbols(0).SYMBOL, lText(1).TEXT, lTextSymbols(0).SYMBOL, lDelta(1).VALUE})
         lReceived = TestBackend.Received("RSR_NET_RESULTSET_GET_S")
         Assert.Equal({"APP2", "DP2", "X"}, {lReceived.Element("I_APPLICATION_NAME").Value, lReceived.Element("I_DATA_PROVIDER_NAME").Value, lReceived.Element("I_WITH_BUFFER").Value})
 
         Dim lProviders As New RSR_NET_S_DPTable
-        lProviders.Add(New RSR_NET_S_DP)
+        lProviders.Add(New RSR_NET_S_DP With {.DATAPROVIDER = "DP1"})
         Dim lMCha As RSR_NET_GRID_CHA_MASSTable = Nothing
         Dim lMChavl As RSR_NET_GRID_CHAVL_MASSTable = Nothing
         Dim lMData As RSR_NET_GRID_DATA_MASSTable = Nothing
@@ -173,32 +176,36 @@ Public Class CommandInterfaceTests
         lDelta = Nothing
         lRfc.RSR_NET_RESULTSET_GET_MASS("APP3", lProviders, lMData, lMCha, lMChavl, lMFormat, lMError, lMRanges, lMSymbols, lMText, lMTextSymbols, lDelta, lMessages, Nothing)
         Assert.Equal({2, 1, 1, 2, 1, 2, 1, 2, 1, 2, 1}, {lProviders.Count, lMCha.Count, lMChavl.Count, lMData.Count, lMError.Count, lMFormat.Count, lMRanges.Count, lMSymbols.Count, lMText.Count, lMTextSymbols.Count, lDelta.Count})
+        Assert.Equal({"5", "0CUSTOMER", "C01", "DP2", "No data", "0.0", "R1", "COLLAPSE", "Orders", "DEMO", "DP2"}, {lProviders(1).MAX_X, lMCha(0).IOBJNM, lMChavl(0).CHAVL, lMData(1).DATAPROVIDER, lMError(0).MESSAGE, lMFormat(1).FORMAT, lMRanges(0).NAME, lMSymbols(1).SYMBOL, lMText(0).TEXT, lMTextSymbols(1).TEXT, lDelta(0).DATAPROVIDER})
         lReceived = TestBackend.Received("RSR_NET_RESULTSET_GET_MASS")
         Assert.Equal("APP3", lReceived.Element("I_APPLICATION_NAME").Value)
-        Assert.Single(lReceived.Element("C_T_DATA_PROVIDERS").Elements("item"))
+        Assert.Equal("DP1", lReceived.Element("C_T_DATA_PROVIDERS").Elements("item").Single().Element("DATAPROVIDER").Value)
 
         ' The buffer: deltas go in (and are emptied), messages fill the caller's own table.
         Dim lDeltaIn As New RRS_NET_S_DELTATable
-        lDeltaIn.Add(New RRS_NET_S_DELTA)
+        lDeltaIn.Add(New RRS_NET_S_DELTA With {.DATAPROVIDER = "DP1", .VALUE = "99"})
         Dim lBufferMessages As New BICS_PROV_T_MESSAGE
         Dim lDeltaOut As RRS_NET_S_DELTATable = Nothing
         lRfc.Rsr_Net_Buffer(lDeltaIn, lDeltaOut, lBufferMessages, Nothing)
         Assert.Equal(3, lDeltaOut.Count)
         Assert.Equal(2, lBufferMessages.Count)
+        Assert.Equal({"30", "I"}, {lDeltaOut(2).VALUE, lBufferMessages(1).MSGTY})
         Assert.Empty(lDeltaIn)
-        Assert.Single(TestBackend.Received("RSR_NET_BUFFER").Element("I_T_DELTA").Elements("item"))
+        Assert.Equal("99", TestBackend.Received("RSR_NET_BUFFER").Element("I_T_DELTA").Elements("item").Single().Element("VALUE").Value)
 
         ' Closing a statistics step sends the entries with the close flag and empties them.
         Dim lStatistics As New RSSTA_S_EVENTINPUTTable
-        lStatistics.Add(New RSSTA_S_EVENTINPUT)
-        lStatistics.Add(New RSSTA_S_EVENTINPUT)
+        lStatistics.Add(New RSSTA_S_EVENTINPUT With {.HANDLE = "H1"})
+        lStatistics.Add(New RSSTA_S_EVENTINPUT With {.UNAME = "DEMO"})
         Dim lCloseMessages As BICS_PROV_T_MESSAGE = Nothing
         lRfc.StatisticStepClose(lStatistics, lCloseMessages)
         Assert.Single(lCloseMessages)
+        Assert.Equal("Step closed", lCloseMessages(0).MESSAGE)
         Assert.Empty(lStatistics)
         lReceived = TestBackend.Received("RSR_NET_INTERFACE.")
         Assert.Equal("X", lReceived.Element("I_STATISTIC_CLOSE").Value)
         Assert.Equal(2, lReceived.Element("I_T_STATISTIC_INFO").Elements("item").Count())
+        Assert.Equal("H1", lReceived.Element("I_T_STATISTIC_INFO").Element("item").Element("HANDLE").Value)
 
         Assert.Equal({"+Rsr_Net_Resultset_Get", "-Rsr_Net_Resultset_Get", "+Rsr_Net_Resultset_Get", "-Rsr_Net_Resultset_Get",
                       "+Rsr_Net_Resultset_Get_Mass", "-Rsr_Net_Resultset_Get_Mass", "+Rsr_Net_Buffer", "-Rsr_Net_Buffer",

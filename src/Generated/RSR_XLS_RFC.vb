@@ -156,6 +156,10 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class BICS_PROV_S_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BICS_PROV_T_MESSAGE
@@ -163,6 +167,9 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSSTA_S_EVENTINPUT
+        Public Property EVENTID As String = ""
+        Public Property HANDLE As String = ""
+        Public Property UNAME As String = ""
     End Class
 
     Public Class RSSTA_S_EVENTINPUTTable
@@ -186,6 +193,10 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RRS_NET_S_DELTA
+        Public Property DATAPROVIDER As String = ""
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RRS_NET_S_DELTATable
@@ -193,6 +204,9 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RRX_XLS_GRID
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RRX_XLS_GRIDTable
@@ -200,6 +214,11 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RRX_RANGES
+        Public Property NAME As String = ""
+        Public Property ROW_FROM As String = ""
+        Public Property COL_FROM As String = ""
+        Public Property ROW_TO As String = ""
+        Public Property COL_TO As String = ""
     End Class
 
     Public Class RRX_RANGESTable
@@ -207,6 +226,9 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_XLS_SYMBOLS
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property SYMBOL As String = ""
     End Class
 
     Public Class RSR_XLS_SYMBOLSTable
@@ -214,6 +236,8 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RRX_TEXT
+        Public Property NAME As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_TEXTTable
@@ -221,6 +245,8 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RRX_TXT_SYMBOLS
+        Public Property SYMBOL As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_TXT_SYMBOLSTable
@@ -228,6 +254,10 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_CHA_S
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSR_NET_GRID_CHA_STable
@@ -235,6 +265,11 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_CHAVL_S
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property CHAVL As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSR_NET_GRID_CHAVL_STable
@@ -242,6 +277,9 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_DATA_S
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSR_NET_GRID_DATA_STable
@@ -249,6 +287,9 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_ERROR_S
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSR_NET_GRID_ERROR_STable
@@ -256,6 +297,9 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_FORMAT_S
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property FORMAT As String = ""
     End Class
 
     Public Class RSR_NET_GRID_FORMAT_STable
@@ -263,6 +307,11 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_CHA_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSR_NET_GRID_CHA_MASSTable
@@ -270,6 +319,12 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_CHAVL_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property CHAVL As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSR_NET_GRID_CHAVL_MASSTable
@@ -277,6 +332,10 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_DATA_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSR_NET_GRID_DATA_MASSTable
@@ -284,6 +343,10 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_ERROR_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSR_NET_GRID_ERROR_MASSTable
@@ -291,6 +354,10 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_GRID_FORMAT_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property FORMAT As String = ""
     End Class
 
     Public Class RSR_NET_GRID_FORMAT_MASSTable
@@ -298,6 +365,11 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_NET_S_DP
+        Public Property DATAPROVIDER As String = ""
+        Public Property WITH_BUFFER As String = ""
+        Public Property MAX_X As String = ""
+        Public Property MAX_Y As String = ""
+        Public Property EDITABLE As String = ""
     End Class
 
     Public Class RSR_NET_S_DPTable
@@ -305,6 +377,12 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RRX_RANGES_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property NAME As String = ""
+        Public Property ROW_FROM As String = ""
+        Public Property COL_FROM As String = ""
+        Public Property ROW_TO As String = ""
+        Public Property COL_TO As String = ""
     End Class
 
     Public Class RRX_RANGES_MASSTable
@@ -312,6 +390,10 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RSR_XLS_SYMBOLS_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property ROW As String = ""
+        Public Property COL As String = ""
+        Public Property SYMBOL As String = ""
     End Class
 
     Public Class RSR_XLS_SYMBOLS_MASSTable
@@ -319,6 +401,9 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RRX_TEXT_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property NAME As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_TEXT_MASSTable
@@ -326,6 +411,9 @@ Namespace RSR_XLS_RFC
     End Class
 
     Public Class RRX_TXT_SYMBOLS_MASS
+        Public Property DATAPROVIDER As String = ""
+        Public Property SYMBOL As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_TXT_SYMBOLS_MASSTable
