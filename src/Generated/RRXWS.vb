@@ -297,96 +297,191 @@ Namespace RRXWS
     End Class
 
     Public Class BAPI6111CD
+        Public Property CELL_ORDINAL As String = ""
+        Public Property VALUE As String = ""
+        Public Property FORMATTED_VALUE As String = ""
     End Class
 
     Public Class BAPICONTEN
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class BAPIRET2
+        Public Property TYPE As String = ""
+        Public Property ID As String = ""
+        Public Property NUMBER As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BICS_PROV_S_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RRX_ATR
+        Public Property IOBJNM As String = ""
+        Public Property ATTRINM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RRX_ATTR_DATA
+        Public Property TUPLE_ORDINAL As String = ""
+        Public Property ATTRINM As String = ""
+        Public Property CHAVL As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_AXIS_ATTRS
+        Public Property AXIS As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property ATTRINM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RRX_AXIS_CHARS
+        Public Property AXIS As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RRX_AXIS_DATA
+        Public Property TUPLE_ORDINAL As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property CHAVL As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_AXIS_INFO
+        Public Property AXIS As String = ""
+        Public Property NCHARS As String = ""
+        Public Property NCOORDS As String = ""
     End Class
 
     Public Class RRX_CEL
+        Public Property CELLID As String = ""
+        Public Property ELTUID As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RRX_CON
+        Public Property CONID As String = ""
+        Public Property ACTIVE As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_DIM
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
+        Public Property AXIS As String = ""
     End Class
 
     Public Class RRX_DRILL
+        Public Property IOBJNM As String = ""
+        Public Property AXIS As String = ""
+        Public Property POSIT As String = ""
     End Class
 
     Public Class RRX_FAC
+        Public Property ELTUID As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RRX_HRY_TYPES
+        Public Property IOBJNM As String = ""
+        Public Property HIENM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RRX_MEM
+        Public Property IOBJNM As String = ""
+        Public Property CHAVL As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_PROPERTIES
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RRX_VAR
+        Public Property VNAM As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property SIGN As String = ""
+        Public Property OPT As String = ""
+        Public Property LOW As String = ""
+        Public Property HIGH As String = ""
     End Class
 
     Public Class RRXW1_FIXVAL
+        Public Property KEY As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRXWS_ATTRIBUTE
+        Public Property RENDERER As String = ""
+        Public Property ATTRIBUTE As String = ""
+        Public Property TEXT As String = ""
+        Public Property TYPE As String = ""
     End Class
 
     Public Class RRXWS_RENDER_ATR
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RRXWS_RENDERER
+        Public Property RENDERER As String = ""
+        Public Property TEXT As String = ""
+        Public Property PUBLISHER As String = ""
     End Class
 
     Public Class RRXWS_RENDERER_DEP
+        Public Property RENDERER As String = ""
+        Public Property ATTRIBUTE As String = ""
+        Public Property DEP_ATTRIBUTE As String = ""
+        Public Property DEP_VALUE As String = ""
     End Class
 
     Public Class RRXWS_S_F4_LIST
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSWEBPUB_S_ATR_F4
+        Public Property ATTRINM As String = ""
+        Public Property KEY As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSWEBPUB_S_PARAMETER
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSZ_PUBL_MIME_EXPORT
+        Public Property FOLDER As String = ""
+        Public Property RECURSIVE As String = ""
     End Class
 
     Public Class RSZ_PUBL_MIME_VERSION
+        Public Property FOLDER As String = ""
+        Public Property FILENAME As String = ""
+        Public Property VERSION As String = ""
     End Class
 
     Public Class RSZWMD_X_ITEMPARAM
+        Public Property ITEMID As String = ""
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class W3HTML
+        Public Property LINE As String = ""
     End Class
 
     Public Class BAPI6111CDTable
