@@ -22,6 +22,10 @@ Namespace RSBOLAP_BICS
     End Class
 
     Public Class RSDDSTATDM
+        Public Property INFOCUBE As String = ""
+        Public Property DBSEL As String = ""
+        Public Property DBTRANS As String = ""
+        Public Property TIMEDM As String = ""
     End Class
 
     Public Class RSDDSTATDMTable
@@ -29,6 +33,10 @@ Namespace RSBOLAP_BICS
     End Class
 
     Public Class BICS_PROV_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BICS_PROV_MESSAGETable
@@ -36,6 +44,10 @@ Namespace RSBOLAP_BICS
     End Class
 
     Public Class RSSTA_S_STATOLAP
+        Public Property HANDLE As String = ""
+        Public Property EVENTID As String = ""
+        Public Property INFOCUBE As String = ""
+        Public Property EVTIME As String = ""
     End Class
 
     Public Class RSSTA_S_STATOLAPTable
@@ -43,6 +55,9 @@ Namespace RSBOLAP_BICS
     End Class
 
     Public Class RSSTA_S_EVENTINPUT
+        Public Property EVENTID As String = ""
+        Public Property HANDLE As String = ""
+        Public Property UNAME As String = ""
     End Class
 
     Public Class RSSTA_S_EVENTINPUTTable

@@ -25,6 +25,10 @@ Namespace RSBOLAP_BICS_CONSUMER
     End Class
 
     Public Class BICS_PROV_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BICS_PROV_MESSAGETable
@@ -41,6 +45,9 @@ Namespace RSBOLAP_BICS_CONSUMER
     End Class
 
     Public Class RSSTA_S_EVENTINPUT
+        Public Property EVENTID As String = ""
+        Public Property HANDLE As String = ""
+        Public Property UNAME As String = ""
     End Class
 
     Public Class RSSTA_S_EVENTINPUTTable

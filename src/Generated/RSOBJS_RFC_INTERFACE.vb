@@ -87,12 +87,21 @@ Namespace RSOBJS_RFC_INTERFACE
     End Class
 
     Public Class RSOBJS_S_INPUT_PARAMS
+        Public Property NODEID As String = ""
+        Public Property OBJTYPE As String = ""
+        Public Property INFOCUBE As String = ""
     End Class
 
     Public Class RSOBJS_S_SEARCH_PARAMS
+        Public Property TEXT As String = ""
+        Public Property OBJTYPE As String = ""
+        Public Property MAXHITS As String = ""
     End Class
 
     Public Class RSOBJS_S_SEARCH_ATTR
+        Public Property NAME As String = ""
+        Public Property TEXT As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSOBJS_T_SEARCH_ATTR
@@ -100,6 +109,11 @@ Namespace RSOBJS_RFC_INTERFACE
     End Class
 
     Public Class RSOBJS_S_NODES_RFC
+        Public Property NODEID As String = ""
+        Public Property PARENTID As String = ""
+        Public Property OBJTYPE As String = ""
+        Public Property OBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSOBJS_T_NODES_RFC
@@ -107,6 +121,9 @@ Namespace RSOBJS_RFC_INTERFACE
     End Class
 
     Public Class RSOBJS_S_NODE_PROPERTIES
+        Public Property NODEID As String = ""
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSOBJS_T_NODE_PROPERTIES
@@ -114,15 +131,28 @@ Namespace RSOBJS_RFC_INTERFACE
     End Class
 
     Public Class RSOBJS_S_ALTER_NODE_REFS_RFC
+        Public Property NODEID As String = ""
+        Public Property OBJTYPE As String = ""
+        Public Property OBJNM As String = ""
+        Public Property NEW_OBJNM As String = ""
     End Class
 
     Public Class RSOBJS_S_DELETE_OPTIONS
+        Public Property SIMULATE As String = ""
+        Public Property FORCE As String = ""
+        Public Property WITH_DEPENDENTS As String = ""
     End Class
 
     Public Class RSOBJS_S_CHECK_RESULT_RFC
+        Public Property OBJNM As String = ""
+        Public Property RESULT As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSOBJS_S_WHERE_USED_LIST
+        Public Property OBJTYPE As String = ""
+        Public Property OBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSOBJS_T_WHERE_USED_LIST
@@ -130,12 +160,21 @@ Namespace RSOBJS_RFC_INTERFACE
     End Class
 
     Public Class RSOBJS_S_INIT_PARAMS_RFC
+        Public Property OBJTYPE As String = ""
+        Public Property INFOCUBE As String = ""
+        Public Property LANGU As String = ""
     End Class
 
     Public Class RSOBJS_S_INIT_VALUES_RFC
+        Public Property ROOT As String = ""
+        Public Property OBJTYPE As String = ""
+        Public Property MAXHITS As String = ""
     End Class
 
     Public Class RSOBJS_S_DISP_VALUES_RFC
+        Public Property NAME As String = ""
+        Public Property KEY As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSOBJS_T_DISP_VALUES_RFC
@@ -143,12 +182,22 @@ Namespace RSOBJS_RFC_INTERFACE
     End Class
 
     Public Class RSOBJS_S_CHECK_RFC
+        Public Property NODEID As String = ""
+        Public Property OBJTYPE As String = ""
+        Public Property OBJNM As String = ""
     End Class
 
     Public Class RSOBJS_S_DELETE_RFC
+        Public Property NODEID As String = ""
+        Public Property OBJTYPE As String = ""
+        Public Property OBJNM As String = ""
     End Class
 
     Public Class BICS_PROV_S_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BICS_PROV_T_MESSAGE

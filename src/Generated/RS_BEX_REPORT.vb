@@ -62,21 +62,39 @@ Namespace RS_BEX_REPORT
     End Class
 
     Public Class RSER_IPAR_OBJGET
+        Public Property OBJID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property LANGU As String = ""
     End Class
 
     Public Class RSER_EPAR_OBJGET
+        Public Property OBJID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property NO_CHANGE As String = ""
     End Class
 
     Public Class RSER_IPAR_OBJSET
+        Public Property OBJID As String = ""
+        Public Property DEVCLASS As String = ""
+        Public Property OVERWRITE As String = ""
     End Class
 
     Public Class RSER_X_HEADER
+        Public Property OBJID As String = ""
+        Public Property OWNER As String = ""
+        Public Property CHANGED_BY As String = ""
+        Public Property TIMESTAMP As String = ""
     End Class
 
     Public Class RSER_X_TEXT
+        Public Property LANGU As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSER_X_ERPTTEXTS
+        Public Property TEXTID As String = ""
+        Public Property LANGU As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSER_X_ERPTTEXTSTable
@@ -84,6 +102,10 @@ Namespace RS_BEX_REPORT
     End Class
 
     Public Class RSER_X_ERPTXREF
+        Public Property DATA_PROVIDER As String = ""
+        Public Property OBJTYPE As String = ""
+        Public Property COMPID As String = ""
+        Public Property INFOCUBE As String = ""
     End Class
 
     Public Class RSER_X_ERPTXREFTable
@@ -100,6 +122,10 @@ Namespace RS_BEX_REPORT
     End Class
 
     Public Class BICS_PROV_S_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BICS_PROV_T_MESSAGE

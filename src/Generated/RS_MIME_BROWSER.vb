@@ -35,6 +35,9 @@ Namespace RS_MIME_BROWSER
     End Class
 
     Public Class RSER_X_MIME_URL
+        Public Property URL As String = ""
+        Public Property NAME As String = ""
+        Public Property MIMETYPE As String = ""
     End Class
 
     Public Class RSER_X_MIME_URLTable
@@ -42,6 +45,8 @@ Namespace RS_MIME_BROWSER
     End Class
 
     Public Class RSER_X_MIME_DATA
+        Public Property URL As String = ""
+        Public Property LINE As String = ""
     End Class
 
     Public Class RSER_X_MIME_DATATable
@@ -49,6 +54,10 @@ Namespace RS_MIME_BROWSER
     End Class
 
     Public Class BICS_PROV_S_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class BICS_PROV_T_MESSAGE
