@@ -43,6 +43,7 @@ Public Class RZX0Tests
         Assert.Equal("Plant", lCobPro(1).TXTLG)
         Assert.Equal("0PLANT", lCmp(0).IOBJCMP)
         Assert.Equal({1, 3}, {lDimeT.Count, lHier.Count})
+        Assert.Equal({"0SD_C031", "MATH3"}, {lDimeT(0).DIMENSION, lHier(2).HIENM})
     End Sub
 
     <Fact>
@@ -60,6 +61,7 @@ Public Class RZX0Tests
         Dim lEltDir As RSZ_X_ELTDIRTable = lTables(IRZX0.QueryTableName.RszEltDir)
         Assert.Equal({"REP", "SEL"}, lEltDir.Cast(Of RSZ_X_ELTDIR).Select(Function(r) r.DEFTP))
         Assert.Equal("TXT1", DirectCast(lTables(IRZX0.QueryTableName.RszEltTxt), RSZ_X_ELTTXT_UITable)(0).ELTUID)
+        Assert.Equal("Sales report", DirectCast(lTables(IRZX0.QueryTableName.RszEltTxt), RSZ_X_ELTTXT_UITable)(0).TXTLG)
         Assert.Equal("PRIO1", DirectCast(lTables(IRZX0.QueryTableName.RszEltPrio), RSZ_X_ELTPRIOTable)(0).ELTUID)
         Assert.Equal("PRIO2", DirectCast(lTables(IRZX0.QueryTableName.RszEltPrio_2), RSZ_X_ELTPRIO_2Table)(0).ELTUID)
         Assert.Equal("1", DirectCast(lTables(IRZX0.QueryTableName.RszRange), RSZ_X_RANGETable)(0).ENUM)
@@ -124,7 +126,7 @@ Public Class RZX0Tests
         Assert.Equal({"Q1", "UID_Q1", "GEN1", "E", "A"}, Values("RSZ_X_COMPONENT_ENQUEUE", lNames))
         Assert.Equal(0, lSubrc)
         Assert.True(lCanceled)
-        Assert.Equal(2, lTasks.Count)
+        Assert.Equal({"CHANGE", "DELETE"}, lTasks.Cast(Of RSZ_X_ELTTASK).Select(Function(t) t.TASK))
 
         CommunicationFactory.RZX0.rszxComponentDequeue("Q1", "UID_Q1", "GEN1", "E", lSubrc)
         Assert.Equal({"Q1", "UID_Q1", "GEN1", "E", "A"}, Values("RSZ_X_COMPONENT_DEQUEUE", lNames))
@@ -133,8 +135,8 @@ Public Class RZX0Tests
 
     <Fact>
     Public Sub ValuesGet_SendsSelectionAndReadsValues()
-        Dim lParams As New RSZX_IPAR_VAL_GETTable : lParams.Add(New RSZX_IPAR_VAL_GET)
-        Dim lSelOpt As New RSZX_SELOPTTable : lSelOpt.Add(New RSZX_SELOPT) : lSelOpt.Add(New RSZX_SELOPT)
+        Dim lParams As New RSZX_IPAR_VAL_GETTable : lParams.Add(New RSZX_IPAR_VAL_GET With {.IOBJNM = "0PLANT"})
+        Dim lSelOpt As New RSZX_SELOPTTable : lSelOpt.Add(New RSZX_SELOPT With {.LOW = "1000"}) : lSelOpt.Add(New RSZX_SELOPT With {.LOW = "2000"})
         Dim lEParams As RSZX_EPAR_VAL_GETTable = Nothing, lAtr As RSZX_VALUESTable = Nothing, lValues As RSZX_CHAVLKEYTEXTTable = Nothing, lSubrc As Integer = -1
         CommunicationFactory.RZX0.rszxValuesGet(lParams, Nothing, lSelOpt, lEParams, lAtr, lValues, lSubrc)
 
@@ -143,6 +145,8 @@ Public Class RZX0Tests
         Assert.Equal({"Hamburg", "Berlin"}, lValues.Cast(Of RSZX_CHAVLKEYTEXT).Select(Function(r) r.TEXT))
         Assert.Equal("2000", lValues(1).CHAVL_EXT)
         Assert.Equal({3, 1}, {lAtr.Count, lEParams.Count})
+        Assert.Equal({"0PLANT", "2000"}, {Rows("RSZ_X_VALUES_GET", "I_T_PARAMS")(0).Element("IOBJNM").Value, Rows("RSZ_X_VALUES_GET", "I_T_SELOPT")(1).Element("LOW").Value})
+        Assert.Equal({"M", "X"}, {lAtr(2).VALUE, lEParams(0).MORE_VALUES_EXIST})
     End Sub
 
     <Theory>
@@ -150,20 +154,20 @@ Public Class RZX0Tests
     <InlineData(True)>
     Public Sub MembersAndMemberTexts_ReadTypedResults(ByVal i740 As Boolean)
         Dim lSuffix As String = If(i740, "_740", "")
-        TestBackend.Reply("RSZ_X_MEMBERS_GET" & lSuffix, "<REPLY><E_SUBRC>0</E_SUBRC><E_MORE_MEMBERS_EXIST>X</E_MORE_MEMBERS_EXIST><E_T_MEMBER_LIST><item/><item/><item/></E_T_MEMBER_LIST><C_T_DEP><item/></C_T_DEP></REPLY>")
+        TestBackend.Reply("RSZ_X_MEMBERS_GET" & lSuffix, "<REPLY><E_SUBRC>0</E_SUBRC><E_MORE_MEMBERS_EXIST>X</E_MORE_MEMBERS_EXIST><E_T_MEMBER_LIST><item><CHAVL>1000</CHAVL></item><item><CHAVL>1100</CHAVL></item><item><CHAVL>1200</CHAVL></item></E_T_MEMBER_LIST><C_T_DEP><item><IOBJNM>0PLANT</IOBJNM><CHAVL>HH</CHAVL></item></C_T_DEP></REPLY>")
         TestBackend.Reply("RSZ_X_MEMBER_TEXT_GET" & lSuffix, "<REPLY><E_SUBRC>2</E_SUBRC><E_MEMBER_EXT>1000</E_MEMBER_EXT><E_MEMBER_INT>0000001000</E_MEMBER_INT><E_TXTLG>Hamburg plant</E_TXTLG><E_TXTSH>HH</E_TXTSH></REPLY>")
         Dim lRzx0 As IRZX0 = CommunicationFactory.RZX0
-        Dim lMore As Boolean, lList As RSZ_X_MEMBER_LISTTable = Nothing, lSubrc As Integer = -1, lDepCount As Integer
+        Dim lMore As Boolean, lList As RSZ_X_MEMBER_LISTTable = Nothing, lSubrc As Integer = -1, lDepCount As Integer, lDepChavl As String
         Dim lExt As String = Nothing, lInt As String = Nothing, lTxtLg As String = Nothing, lTxtSh As String = Nothing
         If i740 Then
-            Dim lDep As RSR_X_DEPTable = Nothing
+            Dim lDep As New RSR_X_DEPTable : lDep.Add(New RSR_X_DEP With {.IOBJNM = "0COMP_CODE"})
             lRzx0.rszxMembersGet740("1000", "0PLANT", "CHA", "0SD_C03", "20240101", "X", 50, lMore, lList, lDep, lSubrc)
-            lDepCount = lDep.Count
+            lDepCount = lDep.Count : lDepChavl = lDep(0).CHAVL
             lRzx0.rszxMemberTextGet740("0PLANT", "1000", "", lExt, lInt, "X", "EN", "I", lTxtLg, lTxtSh, Nothing, Nothing, Nothing, lSubrc)
         Else
-            Dim lDep As RSRDEPTable = Nothing
+            Dim lDep As New RSRDEPTable : lDep.Add(New RSRDEP With {.IOBJNM = "0COMP_CODE"})
             lRzx0.rszxMembersGet("1000", "0PLANT", "CHA", "0SD_C03", "20240101", "X", 50, lMore, lList, lDep, lSubrc)
-            lDepCount = lDep.Count
+            lDepCount = lDep.Count : lDepChavl = lDep(0).CHAVL
             lRzx0.rszxMemberTextGet("0PLANT", "1000", "", lExt, lInt, "X", "EN", "I", lTxtLg, lTxtSh, Nothing, Nothing, Nothing, lSubrc)
         End If
 
@@ -171,6 +175,8 @@ Public Class RZX0Tests
             "I_MEMBER_EXT", "I_IOBJNM", "I_IOBJTP", "I_INFOCUBE", "I_DATETO", "I_GIVE_ALL", "I_LIMIT", "I_OBJVERS"))
         Assert.True(lMore)
         Assert.Equal({3, 1}, {lList.Count, lDepCount})
+        Assert.Equal("0COMP_CODE", Rows("RSZ_X_MEMBERS_GET" & lSuffix, "C_T_DEP").Single().Element("IOBJNM").Value)
+        Assert.Equal({"1200", "HH"}, {lList(2).CHAVL, lDepChavl})
         Assert.Equal({"0PLANT", "1000", "X", "EN", "I"}, Values("RSZ_X_MEMBER_TEXT_GET" & lSuffix, "I_IOBJNM", "I_MEMBER_EXT", "I_CHECK_EXISTENCE", "I_LANGU", "I_SELTP"))
         Assert.Equal({"1000", "0000001000", "Hamburg plant", "HH"}, {lExt, lInt, lTxtLg, lTxtSh})
         Assert.Equal(2, lSubrc)
@@ -180,23 +186,26 @@ Public Class RZX0Tests
     Public Sub VariablesGet_FillsEachVariableTable()
         Dim lParams As RSZX_EPAR_VAR_GETTable = Nothing, lDate As RSZX_VARIABLESTable = Nothing, lHier As RSZX_VARIABLESTable = Nothing
         Dim lHNode As RSZX_VARIABLESTable = Nothing, lValue As RSZX_VARIABLESTable = Nothing, lVers As RSZX_VARIABLESTable = Nothing, lSubrc As Integer = -1
-        Dim lIParams As New RSZX_IPAR_VAR_GETTable : lIParams.Add(New RSZX_IPAR_VAR_GET)
+        Dim lIParams As New RSZX_IPAR_VAR_GETTable : lIParams.Add(New RSZX_IPAR_VAR_GET With {.INFOCUBE = "0SD_C03"})
         CommunicationFactory.RZX0.rszxVariablesGet(lIParams, lParams, lDate, lHier, lHNode, lValue, lVers, lSubrc)
-        Assert.Equal(1, Rows("RSZ_X_VARIABLES_GET", "I_T_PARAMS").Count)
+        Assert.Equal("0SD_C03", Rows("RSZ_X_VARIABLES_GET", "I_T_PARAMS").Single().Element("INFOCUBE").Value)
         Assert.Equal(0, lSubrc)
         Assert.Equal({1, 2, 3, 4, 5, 6}, {lDate.Count, lHier.Count, lHNode.Count, lValue.Count, lVers.Count, lParams.Count})
+        Assert.Equal({"ZDATE1", "ZHIER2", "ZNODE3", "ZVAL4", "ZVERS5", "0IOBJ6"}, {lDate(0).VNAM, lHier(1).VNAM, lHNode(2).VNAM, lValue(3).VNAM, lVers(4).VNAM, lParams(5).IOBJNM})
     End Sub
 
     <Fact>
     Public Sub OpenTreeGet_SendsAndReturnsTheTreeTables()
-        Dim lContent As New RSZ_X_TREECONTENTTable : lContent.Add(New RSZ_X_TREECONTENT)
-        Dim lIParams As New RSZX_IPAR_OPEN_TREE_GETTable : lIParams.Add(New RSZX_IPAR_OPEN_TREE_GET) : lIParams.Add(New RSZX_IPAR_OPEN_TREE_GET)
+        Dim lContent As New RSZ_X_TREECONTENTTable : lContent.Add(New RSZ_X_TREECONTENT With {.COMPUID = "UID_Q9"})
+        Dim lIParams As New RSZX_IPAR_OPEN_TREE_GETTable : lIParams.Add(New RSZX_IPAR_OPEN_TREE_GET With {.DEFTP = "REP"}) : lIParams.Add(New RSZX_IPAR_OPEN_TREE_GET With {.DEFTP = "VIEW"})
         Dim lParams As RSZX_EPAR_OPEN_TREE_GETTable = Nothing, lAlerts As RSZ_X_TREECONTENTTable = Nothing, lNodes As RSBB_NODES_TREETable = Nothing
         Dim lRRI As RSZX_RRI_TREECONTENTTable = Nothing, lStructure As RSZ_X_TREESTRUCTURETable = Nothing, lSubrc As Integer = -1
         CommunicationFactory.RZX0.rszxOpenTreeGet(lIParams, lParams, lAlerts, lNodes, lRRI, lContent, lStructure, lSubrc)
         Assert.Equal({1, 2}, {"C_T_TREECONTENT", "I_T_PARAMS"}.Select(Function(t) Rows("RSZ_X_OPEN_TREE_GET", t).Count))
         Assert.Equal(0, lSubrc)
         Assert.Equal({1, 2, 0, 3, 4, 0}, {lAlerts.Count, lNodes.Count, lRRI.Count, lContent.Count, lStructure.Count, lParams.Count})
+        Assert.Equal({"UID_Q9", "VIEW"}, {Rows("RSZ_X_OPEN_TREE_GET", "C_T_TREECONTENT")(0).Element("COMPUID").Value, Rows("RSZ_X_OPEN_TREE_GET", "I_T_PARAMS")(1).Element("DEFTP").Value})
+        Assert.Equal({"ALERT1", "Sales", "Margin report", "N4"}, {lAlerts(0).COMPUID, lNodes(1).TEXT, lContent(2).TXTLG, lStructure(3).PARENTID})
     End Sub
 
     <Fact>
@@ -214,13 +223,16 @@ Public Class RZX0Tests
         Dim lMajor, lMinor, lRev, lMaxMajor, lMaxMinor, lMaxRev, lServer, lFolders, lHistory, lUrl As String
         Dim lParams As RSZ_X_CTG_EPARAMSTable = Nothing, lTexts As RSZ_X_CONTROL_TEXTTable = Nothing
         Dim lOperator As RSZ_X_TREECONTENTTable = Nothing, lTree As RSZ_X_TREESTRUCTURETable = Nothing, lSubrc As Integer = -1
-        CommunicationFactory.RZX0.rszxControlTextsGet("EN", "QD", Nothing, lMajor, lMinor, lRev, lMaxMajor, lMaxMinor, lMaxRev, lServer, lFolders, lHistory, lUrl, lParams, lTexts, lOperator, lTree, lSubrc)
+        Dim lIParams As New RSZ_X_CTG_IPARAMSTable : lIParams.Add(New RSZ_X_CTG_IPARAMS With {.FRONTEND_VERSION = "7.50"})
+        CommunicationFactory.RZX0.rszxControlTextsGet("EN", "QD", lIParams, lMajor, lMinor, lRev, lMaxMajor, lMaxMinor, lMaxRev, lServer, lFolders, lHistory, lUrl, lParams, lTexts, lOperator, lTree, lSubrc)
         Assert.Equal({"EN", "QD"}, Values("RSZ_X_CONTROL_TEXTS_GET", "I_LANGU", "I_TEXTGROUP"))
         Assert.Equal(0, lSubrc)
         Assert.Equal({"7", "", "900", "750", "X", "", "http://localhost:8000"}, {lMajor, lMinor, lMaxRev, lServer, lFolders, lHistory, lUrl})
         Assert.Equal({"SYUNAME", "DEMO"}, {lTexts(0).TARGETID, lTexts(0).CAPTION})
         Assert.Equal("BWTCLNT001", lParams(0).LOG_SYS_NAME)
         Assert.Equal({2, 3}, {lOperator.Count, lTree.Count})
+        Assert.Equal("7.50", Rows("RSZ_X_CONTROL_TEXTS_GET", "I_T_PARAMS").Single().Element("FRONTEND_VERSION").Value)
+        Assert.Equal({"Between", "CMP"}, {lOperator(1).TXTLG, lTree(1).NODEID})
     End Sub
 
     <Fact>
@@ -265,12 +277,14 @@ Public Class RZX0FileTests
         Assert.Equal({"Material reference", "0MATERIAL"}, {lCobPro(2).TXTLG, lCobPro(2).CHABASNM})
         Assert.Equal({"0MATERIAL", "0PLANT"}, {lCmp(0).IOBJNM, lCmp(0).IOBJCMP})
         Assert.Equal({2, 3}, {lDimeT.Count, lHier.Count})
+        Assert.Equal({"D2", "Product", "H3", "Groups"}, {lDimeT(1).DIMENSION, lDimeT(1).TXTLG, lHier(2).HIENM, lHier(2).TXTLG})
 
         Dim lAttributes As RSZ_X_ATTRIBUTESTable = Nothing, lOperators As RSZ_X_OPERATORTable = Nothing
         lRzx0.rszxAttributesGet("0MATERIAL", "0SD_C03", lAttributes, lSubrc)
         lRzx0.rszxQueryDesignerInit(lOperators, lSubrc)
         mRzx0.SimulateQueryDesignerInit()
         Assert.Equal({2, 2, 3}, {lAttributes.Count, lOperators.Count, BExCompatibility.OperatorTable.Count})
+        Assert.Equal({"0SIZE", "Size", "BT", "Between", "Between"}, {lAttributes(1).ATTRINM, lAttributes(1).TXTLG, lOperators(1).OPERATOR, lOperators(1).TXTLG, BExCompatibility.OperatorTable(1).TXTLG})
     End Sub
 
     <Theory>

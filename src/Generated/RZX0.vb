@@ -741,6 +741,7 @@ Namespace RZX0
     End Class
 
     Public Class HTMLLINE
+        Public Property LINE As String = ""
     End Class
 
     Public Class HTMLLINETable
@@ -748,6 +749,9 @@ Namespace RZX0
     End Class
 
     Public Class RRX_ATR
+        Public Property IOBJNM As String = ""
+        Public Property ATTRINM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RRX_ATRTable
@@ -755,6 +759,9 @@ Namespace RZX0
     End Class
 
     Public Class RRX_CEL
+        Public Property CELLID As String = ""
+        Public Property ELTUID As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RRX_CELTable
@@ -762,6 +769,9 @@ Namespace RZX0
     End Class
 
     Public Class RRX_CON
+        Public Property CONID As String = ""
+        Public Property ACTIVE As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_CONTable
@@ -780,6 +790,8 @@ Namespace RZX0
     End Class
 
     Public Class RRX_PROPERTIES
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RRX_PROPERTIESTable
@@ -787,6 +799,10 @@ Namespace RZX0
     End Class
 
     Public Class RRX_X_DIM
+        Public Property ELTUID As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property AXIS As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RRX_X_DIMTable
@@ -794,6 +810,9 @@ Namespace RZX0
     End Class
 
     Public Class RRX_X_FAC
+        Public Property ELTUID As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RRX_X_FACTable
@@ -801,6 +820,10 @@ Namespace RZX0
     End Class
 
     Public Class RRX_X_MEM
+        Public Property ELTUID As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property CHAVL As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RRX_X_MEMTable
@@ -808,6 +831,9 @@ Namespace RZX0
     End Class
 
     Public Class RSBB_NODES_TREE
+        Public Property NODEID As String = ""
+        Public Property PARENTID As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSBB_NODES_TREETable
@@ -815,6 +841,9 @@ Namespace RZX0
     End Class
 
     Public Class RSRDEP
+        Public Property IOBJNM As String = ""
+        Public Property DEPIOBJNM As String = ""
+        Public Property CHAVL As String = ""
     End Class
 
     Public Class RSRDEPTable
@@ -822,6 +851,9 @@ Namespace RZX0
     End Class
 
     Public Class RSR_X_DEP
+        Public Property IOBJNM As String = ""
+        Public Property DEPIOBJNM As String = ""
+        Public Property CHAVL As String = ""
     End Class
 
     Public Class RSR_X_DEPTable
@@ -829,6 +861,10 @@ Namespace RZX0
     End Class
 
     Public Class RSZELTTXT
+        Public Property ELTUID As String = ""
+        Public Property LANGU As String = ""
+        Public Property TXTSH As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZELTTXTTable
@@ -836,6 +872,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_ATTRIBUTE
+        Public Property IOBJNM As String = ""
+        Public Property ATTRINM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_ATTRIBUTETable
@@ -843,6 +882,7 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_ATTRINM
+        Public Property ATTRINM As String = ""
     End Class
 
     Public Class RSZX_ATTRINMTable
@@ -862,6 +902,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_BDN_LAUNCH
+        Public Property URL As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSZX_EPAR_BDN_LAUNCHTable
@@ -869,6 +911,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_GEO_COORD_GET
+        Public Property IOBJNM As String = ""
+        Public Property SHAPEFILE As String = ""
     End Class
 
     Public Class RSZX_EPAR_GEO_COORD_GETTable
@@ -876,6 +920,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_HIER_PROP_GET
+        Public Property NODENAME As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_EPAR_HIER_PROP_GETTable
@@ -883,6 +930,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_HLVL_GET
+        Public Property HIENM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_EPAR_HLVL_GETTable
@@ -890,6 +939,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_I4SEL_GET
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_EPAR_I4SEL_GETTable
@@ -897,6 +948,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_IC_LIST_GET
+        Public Property INFOCUBE As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_EPAR_IC_LIST_GETTable
@@ -904,6 +957,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_MEMBER_TEXT_GET
+        Public Property CHAVL As String = ""
+        Public Property TXTMD As String = ""
     End Class
 
     Public Class RSZX_EPAR_MEMBER_TEXT_GETTable
@@ -911,6 +966,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_MMTEXT_GET
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_EPAR_MMTEXT_GETTable
@@ -918,6 +975,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_OPEN_DELETE
+        Public Property COMPUID As String = ""
+        Public Property DELETED As String = ""
     End Class
 
     Public Class RSZX_EPAR_OPEN_DELETETable
@@ -925,6 +984,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_OPEN_FIND
+        Public Property HITS As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSZX_EPAR_OPEN_FINDTable
@@ -932,6 +993,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_OPEN_PROP_GET
+        Public Property COMPID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_EPAR_OPEN_PROP_GETTable
@@ -939,6 +1002,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_OPEN_TREE_GET
+        Public Property NODEID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_EPAR_OPEN_TREE_GETTable
@@ -946,6 +1011,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_SHAPE_DOWNLOAD
+        Public Property URL As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSZX_EPAR_SHAPE_DOWNLOADTable
@@ -953,6 +1020,7 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_UID_GET
+        Public Property ELTUID As String = ""
     End Class
 
     Public Class RSZX_EPAR_UID_GETTable
@@ -960,6 +1028,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_VAL_GET
+        Public Property IOBJNM As String = ""
+        Public Property MORE_VALUES_EXIST As String = ""
     End Class
 
     Public Class RSZX_EPAR_VAL_GETTable
@@ -967,6 +1037,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_EPAR_VAR_GET
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_EPAR_VAR_GETTable
@@ -974,6 +1046,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_GEO_COORD
+        Public Property CHAVL As String = ""
+        Public Property LONGITUDE As String = ""
+        Public Property LATITUDE As String = ""
     End Class
 
     Public Class RSZX_GEO_COORDTable
@@ -981,6 +1056,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_HIERARCHY
+        Public Property IOBJNM As String = ""
+        Public Property HIENM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_HIERARCHYTable
@@ -988,6 +1066,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_HVALUES
+        Public Property LEVEL As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_HVALUESTable
@@ -995,6 +1075,7 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_INFO_OBJECT
+        Public Property IOBJNM As String = ""
     End Class
 
     Public Class RSZX_INFO_OBJECTTable
@@ -1002,6 +1083,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_BDN_LAUNCH
+        Public Property COMPUID As String = ""
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
     End Class
 
     Public Class RSZX_IPAR_BDN_LAUNCHTable
@@ -1009,6 +1093,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_GEO_COORD_GET
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property CHAVL As String = ""
     End Class
 
     Public Class RSZX_IPAR_GEO_COORD_GETTable
@@ -1016,6 +1103,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_HIER_PROP_GET
+        Public Property IOBJNM As String = ""
+        Public Property HIENM As String = ""
+        Public Property NODENAME As String = ""
     End Class
 
     Public Class RSZX_IPAR_HIER_PROP_GETTable
@@ -1023,6 +1113,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_HLVL_GET
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property HIENM As String = ""
     End Class
 
     Public Class RSZX_IPAR_HLVL_GETTable
@@ -1030,6 +1123,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_I4SEL_GET
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
     End Class
 
     Public Class RSZX_IPAR_I4SEL_GETTable
@@ -1037,6 +1132,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_IC_LIST_GET
+        Public Property INFOAREA As String = ""
+        Public Property INFOCUBE As String = ""
     End Class
 
     Public Class RSZX_IPAR_IC_LIST_GETTable
@@ -1044,6 +1141,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_MEMBER_TEXT_GET
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property DATETO As String = ""
     End Class
 
     Public Class RSZX_IPAR_MEMBER_TEXT_GETTable
@@ -1051,6 +1151,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_MMTEXT_GET
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property LANGU As String = ""
     End Class
 
     Public Class RSZX_IPAR_MMTEXT_GETTable
@@ -1058,6 +1161,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_OPEN_DELETE
+        Public Property COMPUID As String = ""
+        Public Property DEFTP As String = ""
     End Class
 
     Public Class RSZX_IPAR_OPEN_DELETETable
@@ -1065,6 +1170,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_OPEN_FIND
+        Public Property DEFTP As String = ""
+        Public Property INFOCUBE As String = ""
+        Public Property PATTERN As String = ""
     End Class
 
     Public Class RSZX_IPAR_OPEN_FINDTable
@@ -1072,6 +1180,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_OPEN_PROP_GET
+        Public Property COMPUID As String = ""
+        Public Property DEFTP As String = ""
     End Class
 
     Public Class RSZX_IPAR_OPEN_PROP_GETTable
@@ -1079,6 +1189,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_OPEN_TREE_GET
+        Public Property DEFTP As String = ""
+        Public Property INFOCUBE As String = ""
     End Class
 
     Public Class RSZX_IPAR_OPEN_TREE_GETTable
@@ -1086,6 +1198,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_SHAPE_DOWNLOAD
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
     End Class
 
     Public Class RSZX_IPAR_SHAPE_DOWNLOADTable
@@ -1093,6 +1207,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_UID_GET
+        Public Property DEFTP As String = ""
+        Public Property COUNT As String = ""
     End Class
 
     Public Class RSZX_IPAR_UID_GETTable
@@ -1100,6 +1216,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_VAL_GET
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property MAXROWS As String = ""
     End Class
 
     Public Class RSZX_IPAR_VAL_GETTable
@@ -1107,6 +1226,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_IPAR_VAR_GET
+        Public Property INFOCUBE As String = ""
+        Public Property IOBJNM As String = ""
     End Class
 
     Public Class RSZX_IPAR_VAR_GETTable
@@ -1114,6 +1235,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_MAP
+        Public Property HANDLE As String = ""
+        Public Property ELTUID As String = ""
     End Class
 
     Public Class RSZX_MAPTable
@@ -1121,6 +1244,11 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_MEMBER
+        Public Property IOBJNM As String = ""
+        Public Property CHAVL As String = ""
+        Public Property CHAVL_EXT As String = ""
+        Public Property TXTSH As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_MEMBERTable
@@ -1128,6 +1256,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_PROP_TEXTS
+        Public Property NAME As String = ""
+        Public Property TEXT As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSZX_PROP_TEXTSTable
@@ -1135,6 +1266,10 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_RRI_TREECONTENT
+        Public Property NODEID As String = ""
+        Public Property COMPID As String = ""
+        Public Property COMPUID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_RRI_TREECONTENTTable
@@ -1142,6 +1277,11 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_SELOPT
+        Public Property IOBJNM As String = ""
+        Public Property SIGN As String = ""
+        Public Property OPT As String = ""
+        Public Property LOW As String = ""
+        Public Property HIGH As String = ""
     End Class
 
     Public Class RSZX_SELOPTTable
@@ -1149,6 +1289,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_SHAPEFILE_LIST
+        Public Property IOBJNM As String = ""
+        Public Property FILENAME As String = ""
+        Public Property URL As String = ""
     End Class
 
     Public Class RSZX_SHAPEFILE_LISTTable
@@ -1156,6 +1299,10 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_VALUES
+        Public Property CHAVL As String = ""
+        Public Property ATTRINM As String = ""
+        Public Property VALUE As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSZX_VALUESTable
@@ -1163,6 +1310,10 @@ Namespace RZX0
     End Class
 
     Public Class RSZX_VARIABLES
+        Public Property VARUNIID As String = ""
+        Public Property VNAM As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZX_VARIABLESTable
@@ -1170,6 +1321,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_ATTRIBUTES
+        Public Property ATTRINM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_ATTRIBUTESTable
@@ -1244,6 +1397,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_CTG_IPARAMS
+        Public Property FRONTEND_VERSION As String = ""
+        Public Property QD_VERSION As String = ""
     End Class
 
     Public Class RSZ_X_CTG_IPARAMSTable
@@ -1251,6 +1406,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_DIMET
+        Public Property DIMENSION As String = ""
+        Public Property IOBJNM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_DIMETTable
@@ -1300,6 +1458,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_ELTTASK
+        Public Property ELTUID As String = ""
+        Public Property TASK As String = ""
     End Class
 
     Public Class RSZ_X_ELTTASKTable
@@ -1308,6 +1468,9 @@ Namespace RZX0
 
     Public Class RSZ_X_ELTTXT_UI
         Public Property ELTUID As String = ""
+        Public Property LANGU As String = ""
+        Public Property TXTSH As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_ELTTXT_UITable
@@ -1340,6 +1503,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_IOBJ_HIE
+        Public Property IOBJNM As String = ""
+        Public Property HIENM As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_IOBJ_HIETable
@@ -1347,6 +1513,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_MEMBER_LIST
+        Public Property CHAVL As String = ""
+        Public Property CHAVL_EXT As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_MEMBER_LISTTable
@@ -1354,6 +1523,8 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_OPERATOR
+        Public Property [OPERATOR] As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_OPERATORTable
@@ -1379,6 +1550,11 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_TREECONTENT
+        Public Property NODEID As String = ""
+        Public Property COMPID As String = ""
+        Public Property COMPUID As String = ""
+        Public Property INFOCUBE As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_TREECONTENTTable
@@ -1386,6 +1562,9 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_TREESTRUCTURE
+        Public Property NODEID As String = ""
+        Public Property PARENTID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_TREESTRUCTURETable
@@ -1409,6 +1588,10 @@ Namespace RZX0
     End Class
 
     Public Class RSZ_X_WHERE_USED_INFO
+        Public Property COMPUID As String = ""
+        Public Property COMPID As String = ""
+        Public Property DEFTP As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZ_X_WHERE_USED_INFOTable
