@@ -325,27 +325,55 @@ Namespace RZX2
     End Class
 
     Public Class BICS_PROV_S_MESSAGE
+        Public Property MSGTY As String = ""
+        Public Property MSGID As String = ""
+        Public Property MSGNO As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSDT_EPAR_OBJGET
+        Public Property OBJID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property TSTPNM As String = ""
+        Public Property TIMESTMP As String = ""
     End Class
 
     Public Class RSDT_EPAR_OBJSET
+        Public Property OBJID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property TIMESTMP As String = ""
     End Class
 
     Public Class RSDT_IPAR_OBJGET
+        Public Property OBJID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property LANGU As String = ""
     End Class
 
     Public Class RSDT_IPAR_OBJSET
+        Public Property OBJID As String = ""
+        Public Property OVERWRITE As String = ""
     End Class
 
     Public Class RSDT_X_BITMHEAD
+        Public Property OBJID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property ITEMTYPE As String = ""
+        Public Property OWNER As String = ""
+        Public Property TIMESTMP As String = ""
     End Class
 
     Public Class RSDT_X_BTMPHEAD
+        Public Property OBJID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property OWNER As String = ""
+        Public Property TIMESTMP As String = ""
     End Class
 
     Public Class RSDT_X_HEADTXT
+        Public Property LANGU As String = ""
+        Public Property TXTSH As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_BLOBDATA
@@ -359,108 +387,206 @@ Namespace RZX2
     End Class
 
     Public Class RSZW_EPAR_ESCAPE
+        Public Property NAME As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSZW_EPAR_ITEMGET
+        Public Property ITEMID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_EPAR_ITEMSET
+        Public Property ITEMID As String = ""
+        Public Property MSGTY As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSZW_EPAR_OBJDELETE
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
+        Public Property MSGTY As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSZW_EPAR_OBJSAVECHK
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
+        Public Property STATUS As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSZW_EPAR_OOBJGET
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_EPAR_TMPLGET
+        Public Property TEMPLATEID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_EPAR_TMPLINFOGET
+        Public Property TEMPLATEID As String = ""
+        Public Property TXTLG As String = ""
+        Public Property OWNER As String = ""
     End Class
 
     Public Class RSZW_EPAR_TMPLSET
+        Public Property TEMPLATEID As String = ""
+        Public Property MSGTY As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RSZW_FILTER
+        Public Property NAME As String = ""
+        Public Property SIGN As String = ""
+        Public Property OPT As String = ""
+        Public Property LOW As String = ""
+        Public Property HIGH As String = ""
     End Class
 
     Public Class RSZW_IPAR_ESCAPE
+        Public Property NAME As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RSZW_IPAR_ITEMGET
+        Public Property ITEMID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property LANGU As String = ""
     End Class
 
     Public Class RSZW_IPAR_ITEMSET
+        Public Property ITEMID As String = ""
+        Public Property TXTLG As String = ""
+        Public Property OVERWRITE As String = ""
     End Class
 
     Public Class RSZW_IPAR_OBJDELETE
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
     End Class
 
     Public Class RSZW_IPAR_OBJDEQUEUE
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
     End Class
 
     Public Class RSZW_IPAR_OBJENQUEUE
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
     End Class
 
     Public Class RSZW_IPAR_OBJSAVECHK
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
     End Class
 
     Public Class RSZW_IPAR_OBJ_DELETE
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
     End Class
 
     Public Class RSZW_IPAR_OOBJGET
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
     End Class
 
     Public Class RSZW_IPAR_STYLESH
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSZW_IPAR_TMPLGET
+        Public Property TEMPLATEID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property LANGU As String = ""
     End Class
 
     Public Class RSZW_IPAR_TMPLINFOGET
+        Public Property TEMPLATEID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property LANGU As String = ""
     End Class
 
     Public Class RSZW_IPAR_TMPLSET
+        Public Property TEMPLATEID As String = ""
+        Public Property TXTLG As String = ""
+        Public Property OVERWRITE As String = ""
     End Class
 
     Public Class RSZW_IPAR_URLSET
+        Public Property NAME As String = ""
+        Public Property URL As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_ITEM
+        Public Property ITEMID As String = ""
+        Public Property ITEMTYPE As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_ITEMATTR
+        Public Property ITEMID As String = ""
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSZW_PROPERTIES
+        Public Property NAME As String = ""
+        Public Property VALUE As String = ""
     End Class
 
     Public Class RSZW_QUERYVIEW
+        Public Property VIEWID As String = ""
+        Public Property COMPID As String = ""
+        Public Property INFOCUBE As String = ""
     End Class
 
     Public Class RSZW_TEMPLATE
+        Public Property TEMPLATEID As String = ""
+        Public Property OBJVERS As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_TREENODES
+        Public Property NODEID As String = ""
+        Public Property PARENTID As String = ""
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_USELIST
+        Public Property TLOGO As String = ""
+        Public Property OBJID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class RSZW_X_TEMPLATETEXT
+        Public Property TEXTID As String = ""
+        Public Property LANGU As String = ""
+        Public Property TEXT As String = ""
     End Class
 
     Public Class RZX2_EPAR_NODE_PROPERTIES
+        Public Property NODEID As String = ""
+        Public Property MSGTY As String = ""
+        Public Property MESSAGE As String = ""
     End Class
 
     Public Class RZX2_IPAR_NODE_PROPERTIES
+        Public Property ACTION As String = ""
+        Public Property NODEID As String = ""
+        Public Property PARENTID As String = ""
+        Public Property TXTLG As String = ""
     End Class
 
     Public Class W3HTML
+        Public Property LINE As String = ""
     End Class
 
     Public Class BICS_PROV_T_MESSAGE
