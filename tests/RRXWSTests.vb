@@ -20,12 +20,6 @@ Public Class RRXWSTests
         Return TestBackend.Received(iFunction).Element(iTable).Elements("item").Count()
     End Function
 
-    ''' <summary>A field the back end received in a structure, or in the first row of a table.</summary>
-    Private Shared Function FieldSent(ByVal iFunction As String, ByVal iParameter As String, ByVal iField As String) As String
-        Dim lSent As XElement = TestBackend.Received(iFunction).Element(iParameter)
-        Return CStr(If(lSent.Element("item"), lSent).Element(iField))
-    End Function
-
     <Fact>
     Public Sub Rfc_RenderersItemTagsItemsViewsAndRendererInput()
         Dim lRRXWS As IRRXWS = CommunicationFactory.RRXWS
@@ -45,7 +39,7 @@ Public Class RRXWSTests
         Dim lHtml As W3HTMLTable = Nothing, lTagReturn As New BAPIRET2 With {.TYPE = "I"}
         lRRXWS.RRXWS_GET_ITEM_TAG("ITEM1", "Item one", "VIEW1", "View one", "WB_ITEM", "WB_VIEW", lTagReturn, lHtml)
         AssertSent("RRXWS_GET_ITEM_TAG", "I_ITEMID", "ITEM1", "I_ITEM_NAME", "Item one", "I_VIEWID", "VIEW1", "I_VIEW_NAME", "View one", "I_WBID_ITEM", "WB_ITEM", "I_WBID_VIEW", "WB_VIEW")
-        Assert.Equal("I", FieldSent("RRXWS_GET_ITEM_TAG", "C_S_RETURN", "TYPE"))
+        Assert.Equal("I", SentField("RRXWS_GET_ITEM_TAG", "C_S_RETURN", "TYPE"))
         Assert.Equal(2, lHtml.Count)
         Assert.Equal("</object>", lHtml(1).LINE)
         Assert.Equal("Tag built", lTagReturn.MESSAGE)
@@ -62,8 +56,8 @@ Public Class RRXWSTests
         AssertSent("RRXWS_SAVE_VIEW", "I_DESCRIPTION", "My view", "I_OVERWRITE", "X", "I_VIEWID", "VIEW1", "I_VIEWIDGLOBAL", "GLOBAL1", "I_WBID", "WB1")
         Assert.Equal(2, RowsSent("RRXWS_SAVE_VIEW", "I_T_DRILL"))
         Assert.Equal(1, RowsSent("RRXWS_SAVE_VIEW", "I_T_VAR"))
-        Assert.Equal("VAR1", FieldSent("RRXWS_SAVE_VIEW", "I_T_VAR", "VNAM"))
-        Assert.Equal("0CUSTOMER", FieldSent("RRXWS_SAVE_VIEW", "I_T_DRILL", "IOBJNM"))
+        Assert.Equal("VAR1", SentField("RRXWS_SAVE_VIEW", "I_T_VAR", "VNAM"))
+        Assert.Equal("0CUSTOMER", SentField("RRXWS_SAVE_VIEW", "I_T_DRILL", "IOBJNM"))
         Assert.Equal(0, RowsSent("RRXWS_SAVE_VIEW", "I_T_ATR"))
         Assert.Equal(4, lSubrc)
         Assert.Equal(2, lMsg.Count)
@@ -111,7 +105,7 @@ Public Class RRXWSTests
         lParams.Add(New RSWEBPUB_S_PARAMETER With {.NAME = "MAXROWS", .VALUE = "100"})
         lRRXWS.RRXWS_WEBPUBGETF4_CreateET(lF4Subrc, lParams, lChavt, lHtml)
         Assert.Equal(2, RowsSent("RRXWS_WEBPUBGETF4", "I_T_PARAMS"))
-        Assert.Equal("0COUNTRY", FieldSent("RRXWS_WEBPUBGETF4", "I_T_PARAMS", "VALUE"))
+        Assert.Equal("0COUNTRY", SentField("RRXWS_WEBPUBGETF4", "I_T_PARAMS", "VALUE"))
         Assert.Equal(8, lF4Subrc)
         Assert.Equal(3, lChavt.Count)
         Assert.Equal(1, lHtml.Count)
@@ -126,7 +120,7 @@ Public Class RRXWSTests
         Assert.Equal(1, RowsSent("RRXWS_WEB_PUB_GET_F4_LIST", "C_T_PARAMS"))
         Assert.Equal(2, lListSubrc)
         Assert.Equal(3, lList.Count)
-        Assert.Equal("0CALYEAR", FieldSent("RRXWS_WEB_PUB_GET_F4_LIST", "C_T_PARAMS", "NAME"))
+        Assert.Equal("0CALYEAR", SentField("RRXWS_WEB_PUB_GET_F4_LIST", "C_T_PARAMS", "NAME"))
         Assert.Equal("2025", lList(2).VALUE)
 
         Dim lVhParams As RSWEBPUB_T_PARAMETER = Nothing, lVhChavt As RSWEBPUB_T_ATR_F4 = Nothing, lVhHtml As RRXW3THTML = Nothing, lVhMessage As BICS_PROV_T_MESSAGE = Nothing
@@ -136,8 +130,8 @@ Public Class RRXWSTests
         lRRXWS.RRXWS_WEBPUBGETVH("<context/>", "<object/>", New RSZWMD_X_ITEMPARAM With {.ITEMID = "ITEM1", .NAME = "FILTER"}, "/item/param", "TMPL1", lMessages, lResult, lVhSubrc, lVhParams, lVhChavt, lVhHtml, lVhMessage, lMaxType)
         AssertSent("RRXWS_WEBPUBGETVH", "I_CONTEXTXML", "<context/>", "I_OBJECTXML", "<object/>", "I_PARAMXPATH", "/item/param", "I_TMPLID", "TMPL1")
         Assert.Equal(1, RowsSent("RRXWS_WEBPUBGETVH", "I_T_PARAMS"))
-        Assert.Equal("0CALYEAR", FieldSent("RRXWS_WEBPUBGETVH", "I_T_PARAMS", "VALUE"))
-        Assert.Equal("ITEM1", FieldSent("RRXWS_WEBPUBGETVH", "I_PARAMMETADATA", "ITEMID"))
+        Assert.Equal("0CALYEAR", SentField("RRXWS_WEBPUBGETVH", "I_T_PARAMS", "VALUE"))
+        Assert.Equal("ITEM1", SentField("RRXWS_WEBPUBGETVH", "I_PARAMMETADATA", "ITEMID"))
         Assert.Equal("one warning", lMessages)
         Assert.Equal("<values/>", lResult)
         Assert.Equal("W", lMaxType)
@@ -162,7 +156,7 @@ Public Class RRXWSTests
         Assert.Equal(2, RowsSent("RRXWS_MIME_EXPORT", "I_T_FOLDER"))
         Assert.Equal(1, lMimeSubrc)
         Assert.Equal(1, lVersions.Count)
-        Assert.Equal("/MIME/A", FieldSent("RRXWS_MIME_EXPORT", "I_T_FOLDER", "FOLDER"))
+        Assert.Equal("/MIME/A", SentField("RRXWS_MIME_EXPORT", "I_T_FOLDER", "FOLDER"))
         Assert.Equal("logo.gif", lVersions(0).FILENAME)
     End Sub
 
@@ -196,7 +190,7 @@ Public Class RRXWSTests
         Assert.NotNull(lReturn)
         Assert.Equal(2, lCustom.Count)
         Assert.Equal(1, lRender.Count)
-        Assert.Equal("I", FieldSent("RRXWS_LOAD_ITEM", "C_S_RETURN", "TYPE"))
+        Assert.Equal("I", SentField("RRXWS_LOAD_ITEM", "C_S_RETURN", "TYPE"))
         Assert.Equal("Item loaded", lReturn.MESSAGE)
         Assert.Equal("HEIGHT", lCustom(1).NAME)
         Assert.Equal("1", lRender(0).VALUE)

@@ -24,12 +24,6 @@ Public Class RSWADTests
         Return iParameters.Select(Function(p) If(p.Contains("_T_"), CStr(lReceived.Element(p).Elements().Count()), lReceived.Element(p).Value)).ToArray()
     End Function
 
-    ''' <summary>A field of the first row (or of the structure) the back end received in a parameter.</summary>
-    Private Shared Function SentField(ByVal iFunction As String, ByVal iParameter As String, ByVal iField As String) As String
-        Dim lParameter As XElement = TestBackend.Received(iFunction).Element(iParameter)
-        Return If(lParameter.Element("item"), lParameter).Element(iField).Value
-    End Function
-
     <Fact>
     Public Sub UrlGet_SendsEachInputUnderItsName_CreateETReplacesMessages()
         Dim lRSWAD As IRSWAD = Connect()

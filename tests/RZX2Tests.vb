@@ -35,12 +35,6 @@ Public Class RZX2Tests
         Return iParameters.Select(Function(p) lReceived.Element(p).Value).ToArray()
     End Function
 
-    ''' <summary>A received field of a structure, or of a table's first row.</summary>
-    Private Shared Function Field(ByVal iFunction As String, ByVal iParameter As String, ByVal iField As String) As String
-        Dim lParameter As XElement = TestBackend.Received(iFunction).Element(iParameter)
-        Return If(lParameter.Element("item"), lParameter).Element(iField).Value
-    End Function
-
     ''' <summary>A table of iRows rows: iFirst, then blank ones.</summary>
     Private Shared Function Table(Of T As {BExTable, New})(ByVal iFirst As Object, Optional ByVal iRows As Integer = 1) As T
         Dim lTable As T = Make(Of T)(iRows)
@@ -56,13 +50,13 @@ Public Class RZX2Tests
         Dim lAttr As RSZW_ITEMATTRTable = Nothing, lOut As RSZW_EPAR_ITEMGETTable = Nothing, lSetOut As RSZW_EPAR_ITEMSETTable = Nothing
         lRZX2.RZX2_ITEM_GET(lSubrc, Table(Of RSZW_IPAR_ITEMGETTable)(New RSZW_IPAR_ITEMGET With {.ITEMID = "ITEM_A"}, 2), lData, lInfo, lItem, lAttr, lOut)
         Assert.Equal({2, 4}, {Rows("RZX2_ITEM_GET", "I_T_PARAMS")(0), lSubrc})
-        Assert.Equal({"ITEM_A", "CHART", "300", "Sales chart"}, {Field("RZX2_ITEM_GET", "I_T_PARAMS", "ITEMID"), lItem(0).ITEMTYPE, lAttr(0).VALUE, lOut(0).TXTLG})
+        Assert.Equal({"ITEM_A", "CHART", "300", "Sales chart"}, {SentField("RZX2_ITEM_GET", "I_T_PARAMS", "ITEMID"), lItem(0).ITEMTYPE, lAttr(0).VALUE, lOut(0).TXTLG})
         Assert.Equal({"L1", "L2", "B1", "7", "X"}, {lData(0).LINE, lData(1).LINE, lInfo(0).BLOBID, lInfo(0).BLOBLEN, lInfo(0).CHARTTYPE})
         Assert.Equal({3, 4, 5}, {lItem.Count, lAttr.Count, lOut.Count})
 
         ' What the get returned goes back as the changing tables of the set.
         lRZX2.RZX2_ITEM_SET(lSubrc, Table(Of RSZW_IPAR_ITEMSETTable)(New RSZW_IPAR_ITEMSET With {.TXTLG = "New text"}), lData, lInfo, lItem, lAttr, lSetOut)
-        Assert.Equal({"New text", "CHART", "WIDTH"}, {Field("RZX2_ITEM_SET", "I_T_PARAMS", "TXTLG"), Field("RZX2_ITEM_SET", "C_T_ITEM", "ITEMTYPE"), Field("RZX2_ITEM_SET", "C_T_ITEMATTR", "NAME")})
+        Assert.Equal({"New text", "CHART", "WIDTH"}, {SentField("RZX2_ITEM_SET", "I_T_PARAMS", "TXTLG"), SentField("RZX2_ITEM_SET", "C_T_ITEM", "ITEMTYPE"), SentField("RZX2_ITEM_SET", "C_T_ITEMATTR", "NAME")})
         Assert.Equal({"L1L2", "B17X"}, Sent("RZX2_ITEM_SET", "C_T_BLOBDATA", "C_T_BLOBINFO"))
         Assert.Equal({1, 3, 4}, Rows("RZX2_ITEM_SET", "I_T_PARAMS", "C_T_ITEM", "C_T_ITEMATTR"))
         Assert.Equal({2, 1, 2}, {lSubrc, lItem.Count, lSetOut.Count})
@@ -78,13 +72,13 @@ Public Class RZX2Tests
         Dim lOut As RSZW_EPAR_TMPLGETTable = Nothing
         lRZX2.RZX2_TEMPLATE_GET(lSubrc, lTemplate, Table(Of RSZW_IPAR_TMPLGETTable)(New RSZW_IPAR_TMPLGET With {.TEMPLATEID = "TPL_A"}, 2), lTmpl, lData, lInfo, lItem, lAttr, lItemData, lItemInfo, lOut)
         Assert.Equal({2, 1}, Rows("RZX2_TEMPLATE_GET", "I_T_PARAMS", "C_T_TEMPLATE"))
-        Assert.Equal({"TPL_A", "TPL_X", "A", "Sales template"}, {Field("RZX2_TEMPLATE_GET", "I_T_PARAMS", "TEMPLATEID"), Field("RZX2_TEMPLATE_GET", "C_T_TEMPLATE", "TEMPLATEID"), lTmpl(0).OBJVERS, lOut(0).TXTLG})
+        Assert.Equal({"TPL_A", "TPL_X", "A", "Sales template"}, {SentField("RZX2_TEMPLATE_GET", "I_T_PARAMS", "TEMPLATEID"), SentField("RZX2_TEMPLATE_GET", "C_T_TEMPLATE", "TEMPLATEID"), lTmpl(0).OBJVERS, lOut(0).TXTLG})
         Assert.Equal({"4", "T1", "T", "TB", "I", "IB"}, {CStr(lSubrc), lTemplate, lData(0).LINE, lInfo(0).BLOBID, lItemData(0).LINE, lItemInfo(0).BLOBID})
         Assert.Equal({2, 3, 4, 1}, {lTmpl.Count, lItem.Count, lAttr.Count, lOut.Count})
 
         Dim lSetOut As RSZW_EPAR_TMPLSETTable = Nothing
         lRZX2.RZX2_TEMPLATE_SET("<tmpl/>", lSubrc, Table(Of RSZW_IPAR_TMPLSETTable)(New RSZW_IPAR_TMPLSET With {.OVERWRITE = "X"}, 3), lData, lInfo, lTmpl, lSetOut)
-        Assert.Equal({"X", "TPL_A", "Template saved"}, {Field("RZX2_TEMPLATE_SET", "I_T_PARAMS", "OVERWRITE"), Field("RZX2_TEMPLATE_SET", "C_T_TEMPLATE", "TEMPLATEID"), lSetOut(0).MESSAGE})
+        Assert.Equal({"X", "TPL_A", "Template saved"}, {SentField("RZX2_TEMPLATE_SET", "I_T_PARAMS", "OVERWRITE"), SentField("RZX2_TEMPLATE_SET", "C_T_TEMPLATE", "TEMPLATEID"), lSetOut(0).MESSAGE})
         Assert.Equal({"<tmpl/>", "T", "TB"}, Sent("RZX2_TEMPLATE_SET", "I_TEMPLATE", "C_T_BLOBDATA", "C_T_BLOBINFO"))
         Assert.Equal({3, 2}, Rows("RZX2_TEMPLATE_SET", "I_T_PARAMS", "C_T_TEMPLATE"))
         Assert.Equal({2, 2}, {lSubrc, lSetOut.Count})
@@ -96,7 +90,7 @@ Public Class RZX2Tests
         Assert.Equal({1, 3, 3}, Rows("RZX2_TEMPLATE_INFO_GET", "I_T_PARAMS", "C_T_ITEM", "C_T_QUERYVIEW"))
         Assert.Equal({"8", "T", "TB", "I", "IB"}, {CStr(lSubrc), lData(0).LINE, lInfo(0).BLOBID, lItemData(0).LINE, lItemInfo(0).BLOBID})
         Assert.Equal({1, 2, 3, 4, 5}, {lItem.Count, lView.Count, lAttr.Count, lInfoOut.Count, lTmplOut.Count})
-        Assert.Equal({"TPL_B", "VIEW_X", "QUERY_A", "ITEM_A", "DEMO", "TPL_A"}, {Field("RZX2_TEMPLATE_INFO_GET", "I_T_PARAMS", "TEMPLATEID"), Field("RZX2_TEMPLATE_INFO_GET", "C_T_QUERYVIEW", "VIEWID"),
+        Assert.Equal({"TPL_B", "VIEW_X", "QUERY_A", "ITEM_A", "DEMO", "TPL_A"}, {SentField("RZX2_TEMPLATE_INFO_GET", "I_T_PARAMS", "TEMPLATEID"), SentField("RZX2_TEMPLATE_INFO_GET", "C_T_QUERYVIEW", "VIEWID"),
                      lView(0).COMPID, lItem(0).ITEMID, lInfoOut(0).OWNER, lTmplOut(4).TEMPLATEID})
     End Sub
 
@@ -109,8 +103,8 @@ Public Class RZX2Tests
         lRZX2.RZX2_OBJECT_DEQUEUE(lSubrc2, Table(Of RSZW_IPAR_OBJDEQUEUETable)(New RSZW_IPAR_OBJDEQUEUE With {.OBJID = "O2"}, 2))
         lRZX2.RZX2_BOBJ_ENQUEUE(lType3, lSubrc3, Table(Of RSZW_IPAR_OBJENQUEUETable)(New RSZW_IPAR_OBJENQUEUE With {.TLOGO = "BTMP"}, 3), lMsg3)
         lRZX2.RZX2_BOBJ_DEQUEUE(lType4, lSubrc4, Table(Of RSZW_IPAR_OBJDEQUEUETable)(New RSZW_IPAR_OBJDEQUEUE With {.TLOGO = "BITM"}, 4), lMsg4)
-        Assert.Equal({"O1", "O2", "BTMP", "BITM"}, {Field("RZX2_OBJECT_ENQUEUE", "I_T_PARAMS", "OBJID"), Field("RZX2_OBJECT_DEQUEUE", "I_T_PARAMS", "OBJID"),
-                                                   Field("RZX2_BOBJ_ENQUEUE", "I_T_PARAMS", "TLOGO"), Field("RZX2_BOBJ_DEQUEUE", "I_T_PARAMS", "TLOGO")})
+        Assert.Equal({"O1", "O2", "BTMP", "BITM"}, {SentField("RZX2_OBJECT_ENQUEUE", "I_T_PARAMS", "OBJID"), SentField("RZX2_OBJECT_DEQUEUE", "I_T_PARAMS", "OBJID"),
+                                                   SentField("RZX2_BOBJ_ENQUEUE", "I_T_PARAMS", "TLOGO"), SentField("RZX2_BOBJ_DEQUEUE", "I_T_PARAMS", "TLOGO")})
         Assert.Equal({"Locked by DEMO", "RSZW", "104", "E"}, {lMsg3(0).MESSAGE, lMsg3(0).MSGID, lMsg4(1).MSGNO, lMsg4(1).MSGTY})
         Assert.Equal({1, 2, 3, 4}, {Rows("RZX2_OBJECT_ENQUEUE", "I_T_PARAMS")(0), Rows("RZX2_OBJECT_DEQUEUE", "I_T_PARAMS")(0),
                                     Rows("RZX2_BOBJ_ENQUEUE", "I_T_PARAMS")(0), Rows("RZX2_BOBJ_DEQUEUE", "I_T_PARAMS")(0)})
@@ -124,13 +118,13 @@ Public Class RZX2Tests
         Dim lSubrc As Integer = -1, lOut As RSZW_EPAR_OBJDELETETable = Nothing, lUsedBy As RSZW_USELISTTable = Nothing
         lRZX2.ObjectDelete(lSubrc, Table(Of RSZW_IPAR_OBJDELETETable)(New RSZW_IPAR_OBJDELETE With {.OBJID = "TPL_A"}, 2), lOut, lUsedBy)
         Assert.Equal({2, 4, 1, 2}, {Rows("RZX2_OBJECT_DELETE", "I_T_PARAMS")(0), lSubrc, lOut.Count, lUsedBy.Count})
-        Assert.Equal({"TPL_A", "Still in use", "TPL_B"}, {Field("RZX2_OBJECT_DELETE", "I_T_PARAMS", "OBJID"), lOut(0).MESSAGE, lUsedBy(1).OBJID})
+        Assert.Equal({"TPL_A", "Still in use", "TPL_B"}, {SentField("RZX2_OBJECT_DELETE", "I_T_PARAMS", "OBJID"), lOut(0).MESSAGE, lUsedBy(1).OBJID})
         lSubrc = -1 : lOut = Nothing : lUsedBy = Nothing
         lRZX2.RZX2_OBJECT_DELETE(lSubrc, Make(Of RSZW_IPAR_OBJDELETETable)(3), lOut, lUsedBy)
         Assert.Equal({3, 4, 1, 2}, {Rows("RZX2_OBJECT_DELETE", "I_T_PARAMS")(0), lSubrc, lOut.Count, lUsedBy.Count})
         lRZX2.TreeDeleteRFC(lSubrc, Table(Of RSZW_IPAR_OBJ_DELETETable)(New RSZW_IPAR_OBJ_DELETE With {.OBJID = "TPL_C"}))
         Assert.Equal({1, 8}, {Rows("RZX2_TREE_DELETE_RFC", "I_T_PARAMS")(0), lSubrc})
-        Assert.Equal("TPL_C", Field("RZX2_TREE_DELETE_RFC", "I_T_PARAMS", "OBJID"))
+        Assert.Equal("TPL_C", SentField("RZX2_TREE_DELETE_RFC", "I_T_PARAMS", "OBJID"))
         lSubrc = -1
         lRZX2.RZX2_TREE_DELETE_RFC(lSubrc, Make(Of RSZW_IPAR_OBJ_DELETETable)(2))
         Assert.Equal({2, 8}, {Rows("RZX2_TREE_DELETE_RFC", "I_T_PARAMS")(0), lSubrc})
@@ -142,7 +136,7 @@ Public Class RZX2Tests
         Dim lSubrc As Integer = -1, lOut As RSZW_EPAR_OBJSAVECHKTable = Nothing
         lRZX2.ObjectSaveCheck(lSubrc, Table(Of RSZW_IPAR_OBJSAVECHKTable)(New RSZW_IPAR_OBJSAVECHK With {.OBJID = "TPL_A"}, 3), lOut)
         Assert.Equal({3, 4, 2}, {Rows("RZX2_OBJECT_SAVE_CHECK", "I_T_PARAMS")(0), lSubrc, lOut.Count})
-        Assert.Equal({"TPL_A", "EXISTS"}, {Field("RZX2_OBJECT_SAVE_CHECK", "I_T_PARAMS", "OBJID"), lOut(0).STATUS})
+        Assert.Equal({"TPL_A", "EXISTS"}, {SentField("RZX2_OBJECT_SAVE_CHECK", "I_T_PARAMS", "OBJID"), lOut(0).STATUS})
         lSubrc = -1 : lOut = Nothing
         lRZX2.RZX2_OBJECT_SAVE_CHECK(lSubrc, Make(Of RSZW_IPAR_OBJSAVECHKTable)(1), lOut)
         Assert.Equal({1, 4, 2}, {Rows("RZX2_OBJECT_SAVE_CHECK", "I_T_PARAMS")(0), lSubrc, lOut.Count})
@@ -156,11 +150,11 @@ Public Class RZX2Tests
         lRZX2.OpenObjectsGet(lSubrc, lProps, lNodes, lOut, Table(Of RSZW_FILTERTable)(New RSZW_FILTER With {.LOW = "S*"}), Table(Of RSZW_IPAR_OOBJGETTable)(New RSZW_IPAR_OOBJGET With {.TLOGO = "BTMP"}, 2))
         Assert.Equal({1, 2, 3}, Rows("RZX2_OPEN_OBJECTS_GET", "I_T_FILTER", "I_T_PARAMS", "C_T_PROPS"))
         Assert.Equal({4, 1, 2, 4}, {lSubrc, lProps.Count, lNodes.Count, lOut.Count})
-        Assert.Equal({"S*", "BTMP", "50", "Sales", "TPL_A"}, {Field("RZX2_OPEN_OBJECTS_GET", "I_T_FILTER", "LOW"), Field("RZX2_OPEN_OBJECTS_GET", "I_T_PARAMS", "TLOGO"), lProps(0).VALUE, lNodes(1).TXTLG, lOut(0).OBJID})
+        Assert.Equal({"S*", "BTMP", "50", "Sales", "TPL_A"}, {SentField("RZX2_OPEN_OBJECTS_GET", "I_T_FILTER", "LOW"), SentField("RZX2_OPEN_OBJECTS_GET", "I_T_PARAMS", "TLOGO"), lProps(0).VALUE, lNodes(1).TXTLG, lOut(0).OBJID})
         lSubrc = -1 : lProps = Table(Of RSZW_PROPERTIESTable)(New RSZW_PROPERTIES With {.NAME = "MAXROWS"}, 5) : lNodes = Nothing : lOut = Nothing
         lRZX2.RZX2_OPEN_OBJECTS_GET(lSubrc, Make(Of RSZW_FILTERTable)(2), Make(Of RSZW_IPAR_OOBJGETTable)(3), lProps, lNodes, lOut)
         Assert.Equal({2, 3, 5}, Rows("RZX2_OPEN_OBJECTS_GET", "I_T_FILTER", "I_T_PARAMS", "C_T_PROPS"))
-        Assert.Equal("MAXROWS", Field("RZX2_OPEN_OBJECTS_GET", "C_T_PROPS", "NAME"))
+        Assert.Equal("MAXROWS", SentField("RZX2_OPEN_OBJECTS_GET", "C_T_PROPS", "NAME"))
         Assert.Equal({4, 1, 2, 4}, {lSubrc, lProps.Count, lNodes.Count, lOut.Count})
     End Sub
 
@@ -170,7 +164,7 @@ Public Class RZX2Tests
         Dim lSubrc As Integer = -1, lOut As RZX2_EPAR_NODE_PROPERTIESTable = Nothing, lNodes As RSZW_TREENODESTable = Nothing
         lRZX2.NodeManipulation(lSubrc, Table(Of RZX2_IPAR_NODE_PROPERTIESTable)(New RZX2_IPAR_NODE_PROPERTIES With {.PARENTID = "N1", .TXTLG = "Reports"}, 3), lOut, lNodes)
         Assert.Equal({3, 4, 1, 2}, {Rows("RZX2_NODE_MANIPULATION", "I_T_PARAMS")(0), lSubrc, lOut.Count, lNodes.Count})
-        Assert.Equal({"Reports", "N7", "N1"}, {Field("RZX2_NODE_MANIPULATION", "I_T_PARAMS", "TXTLG"), lOut(0).NODEID, lNodes(1).PARENTID})
+        Assert.Equal({"Reports", "N7", "N1"}, {SentField("RZX2_NODE_MANIPULATION", "I_T_PARAMS", "TXTLG"), lOut(0).NODEID, lNodes(1).PARENTID})
         lSubrc = -1 : lOut = Nothing : lNodes = Nothing
         lRZX2.RZX2_NODE_MANIPULATION(lSubrc, Make(Of RZX2_IPAR_NODE_PROPERTIESTable)(1), lOut, lNodes)
         Assert.Equal({1, 4, 1, 2}, {Rows("RZX2_NODE_MANIPULATION", "I_T_PARAMS")(0), lSubrc, lOut.Count, lNodes.Count})
@@ -184,7 +178,7 @@ Public Class RZX2Tests
         lRZX2.RZX2_GET_STYLESHEETS(lSubrc1, Table(Of RSZW_IPAR_STYLESHTable)(New RSZW_IPAR_STYLESH With {.VALUE = "*.css"}), lList)
         lRZX2.RZX2_HTML_ESCAPE(lSubrc2, Table(Of RSZW_IPAR_ESCAPETable)(New RSZW_IPAR_ESCAPE With {.NAME = "T1", .TEXT = "a < b"}, 2), lEscaped)
         lRZX2.RZX2_IVIEW_SAVE(lSubrc3, Table(Of RSZW_IPAR_URLSETTable)(New RSZW_IPAR_URLSET With {.URL = "/web?t=TPL_A"}, 3))
-        Assert.Equal({"*.css", "a < b", "/web?t=TPL_A"}, {Field("RZX2_GET_STYLESHEETS", "I_T_PARAMS", "VALUE"), Field("RZX2_HTML_ESCAPE", "I_T_PARAMS", "TEXT"), Field("RZX2_IVIEW_SAVE", "I_T_PARAMS", "URL")})
+        Assert.Equal({"*.css", "a < b", "/web?t=TPL_A"}, {SentField("RZX2_GET_STYLESHEETS", "I_T_PARAMS", "VALUE"), SentField("RZX2_HTML_ESCAPE", "I_T_PARAMS", "TEXT"), SentField("RZX2_IVIEW_SAVE", "I_T_PARAMS", "URL")})
         Assert.Equal({"default.css", "dark.css", "a &lt; b"}, {lList(0).LINE, lList(2).LINE, lEscaped(0).TEXT})
         Assert.Equal({1, 2, 3}, {Rows("RZX2_GET_STYLESHEETS", "I_T_PARAMS")(0), Rows("RZX2_HTML_ESCAPE", "I_T_PARAMS")(0), Rows("RZX2_IVIEW_SAVE", "I_T_PARAMS")(0)})
         Assert.Equal({4, 4, 4, 3, 2}, {lSubrc1, lSubrc2, lSubrc3, lList.Count, lEscaped.Count})
@@ -196,14 +190,14 @@ Public Class RZX2Tests
         Dim lSubrc As Integer = -1, lType As String = "", lSetOut As RSDT_EPAR_OBJSET = Nothing, lMsg As BICS_PROV_T_MESSAGE = Nothing
         lRZX2.RZX2_BITM_SET("<bitm/>", New RSDT_IPAR_OBJSET With {.OBJID = "ITEM_A"}, New RSDT_X_BITMHEAD With {.ITEMTYPE = "CHART"}, lType, lSubrc, lSetOut,
                             Table(Of RSDT_X_HEADTXTTable)(New RSDT_X_HEADTXT With {.TXTLG = "Sales chart"}), Table(Of RSZW_X_TEMPLATETEXTTable)(New RSZW_X_TEMPLATETEXT With {.TEXT = "Legend"}, 2), lMsg)
-        Assert.Equal({"ITEM_A", "CHART", "Sales chart", "Legend"}, {Field("RZX2_BITM_SET", "I_S_PARAMS", "OBJID"), Field("RZX2_BITM_SET", "C_S_HEAD", "ITEMTYPE"),
-                     Field("RZX2_BITM_SET", "I_T_HEADTXT", "TXTLG"), Field("RZX2_BITM_SET", "I_T_TEXT", "TEXT")})
+        Assert.Equal({"ITEM_A", "CHART", "Sales chart", "Legend"}, {SentField("RZX2_BITM_SET", "I_S_PARAMS", "OBJID"), SentField("RZX2_BITM_SET", "C_S_HEAD", "ITEMTYPE"),
+                     SentField("RZX2_BITM_SET", "I_T_HEADTXT", "TXTLG"), SentField("RZX2_BITM_SET", "I_T_TEXT", "TEXT")})
         Assert.Equal({"20240101120000", "Item saved with warnings"}, {lSetOut.TIMESTMP, lMsg(0).MESSAGE})
         Assert.Equal({"<bitm/>", "W", "2", "1"}, {Sent("RZX2_BITM_SET", "I_DATA")(0), lType, CStr(lSubrc), CStr(lMsg.Count)})
         Assert.Equal({1, 2}, Rows("RZX2_BITM_SET", "I_T_HEADTXT", "I_T_TEXT"))
         lMsg = Nothing
         lRZX2.RZX2_BTMP_SET("<btmp/>", New RSDT_IPAR_OBJSET With {.OVERWRITE = "X"}, New RSDT_X_BTMPHEAD With {.OWNER = "DEMO"}, lType, lSubrc, lSetOut, Make(Of RSDT_X_HEADTXTTable)(2), Make(Of RSZW_X_TEMPLATETEXTTable)(3), lMsg)
-        Assert.Equal({"X", "DEMO", "M", "200"}, {Field("RZX2_BTMP_SET", "I_S_PARAMS", "OVERWRITE"), Field("RZX2_BTMP_SET", "C_S_HEAD", "OWNER"), lSetOut.OBJVERS, lMsg(1).MSGNO})
+        Assert.Equal({"X", "DEMO", "M", "200"}, {SentField("RZX2_BTMP_SET", "I_S_PARAMS", "OVERWRITE"), SentField("RZX2_BTMP_SET", "C_S_HEAD", "OWNER"), lSetOut.OBJVERS, lMsg(1).MSGNO})
         Assert.Equal({"<btmp/>", "I", "4", "2"}, {Sent("RZX2_BTMP_SET", "I_DATA")(0), lType, CStr(lSubrc), CStr(lMsg.Count)})
         Assert.Equal({2, 3}, Rows("RZX2_BTMP_SET", "I_T_HEADTXT", "I_T_TEXT"))
 
@@ -212,12 +206,12 @@ Public Class RZX2Tests
         lMsg = Nothing
         lRZX2.RZX2_BITM_GET(New RSDT_IPAR_OBJGET With {.OBJID = "ITEM_A"}, lData, lType, lSubrc, lBitmHead, lGetOut, lHeadTxt, lMsg, lText)
         Assert.Equal({"bitm", "S", "6"}, {lData, lType, CStr(lSubrc)})
-        Assert.Equal({"ITEM_A", "CHART", "DEMO", "Sales chart", "Item read", "Legend"}, {Field("RZX2_BITM_GET", "I_S_PARAMS", "OBJID"), lBitmHead.ITEMTYPE, lGetOut.TSTPNM, lHeadTxt(0).TXTLG, lMsg(1).MESSAGE, lText(2).TEXT})
+        Assert.Equal({"ITEM_A", "CHART", "DEMO", "Sales chart", "Item read", "Legend"}, {SentField("RZX2_BITM_GET", "I_S_PARAMS", "OBJID"), lBitmHead.ITEMTYPE, lGetOut.TSTPNM, lHeadTxt(0).TXTLG, lMsg(1).MESSAGE, lText(2).TEXT})
         Assert.Equal({1, 2, 3}, {lHeadTxt.Count, lMsg.Count, lText.Count})
         lHeadTxt = Nothing : lMsg = Nothing : lText = Nothing
         lRZX2.RZX2_BTMP_GET(New RSDT_IPAR_OBJGET With {.LANGU = "D"}, lData, lType, lSubrc, lBtmpHead, lGetOut, lHeadTxt, lMsg, lText)
         Assert.Equal({"btmp", "E", "8"}, {lData, lType, CStr(lSubrc)})
-        Assert.Equal({"D", "DEMO", "A", "Vorlage", "Template incomplete", "Title"}, {Field("RZX2_BTMP_GET", "I_S_PARAMS", "LANGU"), lBtmpHead.OWNER, lGetOut.OBJVERS, lHeadTxt(2).TXTSH, lMsg(0).MESSAGE, lText(0).TEXT})
+        Assert.Equal({"D", "DEMO", "A", "Vorlage", "Template incomplete", "Title"}, {SentField("RZX2_BTMP_GET", "I_S_PARAMS", "LANGU"), lBtmpHead.OWNER, lGetOut.OBJVERS, lHeadTxt(2).TXTSH, lMsg(0).MESSAGE, lText(0).TEXT})
         Assert.Equal({3, 1, 2}, {lHeadTxt.Count, lMsg.Count, lText.Count})
         Assert.True(lSetOut IsNot Nothing AndAlso lBitmHead IsNot Nothing AndAlso lBtmpHead IsNot Nothing AndAlso lGetOut IsNot Nothing)
     End Sub

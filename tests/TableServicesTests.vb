@@ -43,11 +43,12 @@ Public Class TableServicesTests
         Assert.Equal({"E1", "E2"}, lReadSingle.Cast(Of RSZ_X_ELTDIR).Select(Function(r) r.ELTUID))
 
         ' One row of a one-field type stays; a blank one is dropped.
-        File.WriteAllText(Path.Combine(lFolder, "C_T_CALC.txt"), "=*-*-*-*=" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "1" & vbCrLf & "RSZ_X_CALC" & vbCrLf & vbCrLf & "ELTUID" & vbCrLf & "CALC1" & vbCrLf)
+        Dim lCalcHeader As String = "=*-*-*-*=" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "1" & vbCrLf & "RSZ_X_CALC" & vbCrLf & vbCrLf & "ELTUID" & vbCrLf
+        File.WriteAllText(Path.Combine(lFolder, "C_T_CALC.txt"), lCalcHeader & "CALC1" & vbCrLf)
         Dim lCalc As New RSZ_X_CALCTable
         BExTableServices.TableFromTXT(lFolder, "C_T_CALC", lCalc, GetType(RSZ_X_CALC))
         Assert.Equal("CALC1", lCalc.Cast(Of RSZ_X_CALC).Single().ELTUID)
-        File.WriteAllText(Path.Combine(lFolder, "C_T_CALC.txt"), "=*-*-*-*=" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "1" & vbCrLf & "RSZ_X_CALC" & vbCrLf & vbCrLf & "ELTUID" & vbCrLf & vbCrLf)
+        File.WriteAllText(Path.Combine(lFolder, "C_T_CALC.txt"), lCalcHeader & vbCrLf)
         BExTableServices.TableFromTXT(lFolder, "C_T_CALC", lCalc, GetType(RSZ_X_CALC))
         Assert.Empty(lCalc)
 

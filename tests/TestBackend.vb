@@ -51,6 +51,12 @@ Friend Module TestBackend
         Return CommunicationFactory.LogOnFromVBA(False, User, iPassword, "BWT", "localhost", 0, "001", "EN", "", "")
     End Function
 
+    ''' <summary>A field the back end received in the last call: of a structure, or of a table's first row.</summary>
+    Friend Function SentField(ByVal iFunction As String, ByVal iParameter As String, ByVal iField As String) As String
+        Dim lParameter As XElement = Received(iFunction).Element(iParameter)
+        Return If(lParameter.Element("item"), lParameter).Element(iField).Value
+    End Function
+
     ''' <summary>A table of iRows blank rows.</summary>
     Friend Function Make(Of T As {BExTable, New})(ByVal iRows As Integer) As T
         Dim lTable As New T
