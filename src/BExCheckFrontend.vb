@@ -72,11 +72,11 @@ Public Class BExCheckFrontend
                 ' The day comes from the last two characters, not from offset 6.
                 Dim lDay As Integer = Integer.Parse(lCheckDate.Substring(lCheckDate.Length - 2))
 
-                ' A check is due when the stored month or year differs from today in either
-                ' direction, or when today's day of month is more than 7 above the stored day.
-                ' Example in the same month: stored day 3 and today 11 gives 8, so it runs; today
-                ' 10 gives 7, so it does not.
-                If (lCurrentDate.Day - lDay) > 7 Or (lCurrentDate.Month - lMonth) >= 1 Or (lCurrentDate.Month - lMonth) < 0 Or (lCurrentDate.Year - lYear) >= 1 Or (lCurrentDate.Year - lYear) < 0 Then
+                ' A check is due when today is more than 7 days after the stored date, or before
+                ' it. Example: stored day 3 and today 11 gives 8, so it runs; today 10 gives 7, so
+                ' it does not.
+                Dim lDaysSinceCheck As Integer = (lCurrentDate.Date - New DateTime(lYear, lMonth, lDay)).Days
+                If lDaysSinceCheck > 7 Or lDaysSinceCheck < 0 Then
                     lDoCheck = True
                 End If
             End If
@@ -99,7 +99,7 @@ Public Class BExCheckFrontend
                 Try
                     ' CreateSubKey makes sure the key exists before it is opened for writing. Any
                     ' failure is ignored, so the check still runs.
-                    Microsoft.Win32.Registry.CurrentUser.CreateSubKey(lRegistryKey)
+                    Microsoft.Win32.Registry.CurrentUser.CreateSubKey(lRegistryKey).Close()
                     Dim lRegKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(lRegistryKey, True)
                     lRegKey.SetValue(lRegistryValueName, lCheckDate)
                     lRegKey.Close()
@@ -110,7 +110,7 @@ Public Class BExCheckFrontend
                 ' Writing under LocalMachine may be denied for a normal user. The failure is
                 ' ignored and the CurrentUser copy remains.
                 Try
-                    Microsoft.Win32.Registry.LocalMachine.CreateSubKey(lRegistryKey)
+                    Microsoft.Win32.Registry.LocalMachine.CreateSubKey(lRegistryKey).Close()
                     Dim lRegKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(lRegistryKey, True)
                     ' A key that could not be opened is skipped rather than written.
                     If Not lRegKey Is Nothing Then

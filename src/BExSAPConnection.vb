@@ -904,18 +904,21 @@ Public Class BExSAPConnection
             ' the current one while the original stays readable.
             mSystemInfo.ORIGINAL_DEFAULT_WORKBOOK = mSystemInfo.DEFAULT_WORKBOOK
 
-            For Each lProperty As PropertyEntry In mSystemInfo.PROPERTY_BAG
-                ' The first entry for an ID wins and later duplicates are dropped.
-                ' StringDictionary keys are case-insensitive, so IDs that differ only in case
-                ' count as duplicates. The break happens only with a debugger attached.
-                If Not mProperties.ContainsKey(lProperty.ID) Then
-                    mProperties.Add(lProperty.ID, lProperty.DATA)
-                Else
-                    If System.Diagnostics.Debugger.IsAttached Then
-                        System.Diagnostics.Debugger.Break()
+            ' Releases before 7.01 send no property bag.
+            If Not mSystemInfo.PROPERTY_BAG Is Nothing Then
+                For Each lProperty As PropertyEntry In mSystemInfo.PROPERTY_BAG
+                    ' The first entry for an ID wins and later duplicates are dropped.
+                    ' StringDictionary keys are case-insensitive, so IDs that differ only in case
+                    ' count as duplicates. The break happens only with a debugger attached.
+                    If Not mProperties.ContainsKey(lProperty.ID) Then
+                        mProperties.Add(lProperty.ID, lProperty.DATA)
+                    Else
+                        If System.Diagnostics.Debugger.IsAttached Then
+                            System.Diagnostics.Debugger.Break()
+                        End If
                     End If
-                End If
-            Next
+                Next
+            End If
 
             ' Servers below "70007" are treated as allowing role changes whatever they sent.
             ' The version read here is the one held by CommunicationFactory.SAPConnection.

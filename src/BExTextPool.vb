@@ -294,6 +294,8 @@ Public Class BExTextPool
             vTextEntry.Text = vText30.CAPTION
             mCache.Add(vTextEntry.Key, vTextEntry)
         Next
+        ' As in CacheCreate: the old cache file is not read back over these texts.
+        mCacheLoaded = True
         RaiseEvent TextCacheCreated()
         CacheFileWriteThreaded()
     End Sub

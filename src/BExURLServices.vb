@@ -221,7 +221,7 @@ Public Class BExURLServices
             ' The fallback address is cached like a real result, so an empty answer is not retried
             ' later in this process.
             If lUrl = "" Then
-                lUrl = "http:\\www.bi-vendor.example"
+                lUrl = "http://www.bi-vendor.example"
             End If
             ' Removes only that exact text and leaves the separators around it. For example,
             ' "a?IWB_INDUSTRY=SAP_BW&x=1" becomes "a?&x=1".

@@ -292,7 +292,7 @@ Public Class CommunicationFactory
 
   ''' <summary>Overloaded method with withGUI parameter first.</summary>
   Public Overloads Shared Function LogOn(ByVal iWithGUI As Boolean, Optional ByVal iWHND As Integer = 1, Optional ByVal iKeepStatInfo As Boolean = False, Optional ByRef eBackEndError As Boolean = False, Optional ByVal iDebugLevel As BExSAPConnection.BExDebugLevel = BExSAPConnection.BExDebugLevel.useDefault) As BExSAPConnection
-    Return LogOn(New IntPtr(1), iWithGUI, iKeepStatInfo, eBackEndError, iDebugLevel)
+    Return LogOn(New IntPtr(iWHND), iWithGUI, iKeepStatInfo, eBackEndError, iDebugLevel)
   End Function
 
   'object ref as params for excel macro
@@ -558,6 +558,9 @@ Public Class CommunicationFactory
 
     Catch ex As Exception
       If Debugger.IsAttached Then Debugger.Break()
+      ' No half set-up connection stays current.
+      If msConnected Then LogOff()
+      eBackEndError = True
       Return Nothing
     End Try
 
@@ -654,6 +657,8 @@ Public Class CommunicationFactory
       Return lConnection
 
     Catch ex As Exception
+      If msConnected Then LogOff()
+      eBackEndError = True
       Return Nothing
     End Try
 
@@ -717,7 +722,7 @@ Public Class CommunicationFactory
     If iTicket <> "" And iSNCName <> "" Then
       SetNCoRfcConfigParameters(psNCoRfcConfigParameters, "SNC_SSO", "0")
     End If
-    If iRouter <> "/H" And iRouter <> "" Then
+    If iRouter <> "/H" And iRouter <> "/H/" And iRouter <> "" Then
       SetNCoRfcConfigParameters(psNCoRfcConfigParameters, "SAPROUTER", iRouter)
     End If
 
@@ -1429,6 +1434,8 @@ Public Class CommunicationFactory
     Dim lkey As Microsoft.Win32.RegistryKey = Nothing
     Try
       lkey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("HTTP\shell\open\command", False)
+      ' Without the key or its default value the empty path goes back, so the caller falls back.
+      If lkey Is Nothing OrElse lkey.GetValue(Nothing) Is Nothing Then Return lDefaultBrowserPath
       ' The command line is lower-cased and stripped of quotes. Example: "C:\B\b.exe" -url "%1"
       ' becomes c:\b\b.exe -url %1.
       lDefaultBrowserPath = lkey.GetValue(Nothing).ToString.ToLower.Replace("""", "")
@@ -1868,6 +1875,7 @@ Public Class CommunicationFactory
         ' If the policy key is missing, lKey is Nothing and the call fails inside the Try. The
         ' previously held value is then returned, which is False on first use.
         lValue = lKey.GetValue("Enabled", lValue)
+        lKey.Close()
 
         If lValue = 0 Then
 
@@ -2053,6 +2061,8 @@ Public Class CommunicationFactory
 
         End If
 
+        If lRegistryKey IsNot Nothing Then lRegistryKey.Close()
+
         '02.01.2012 replaces the one before; anyway, I don't understand why we get a file not found exception when assigning USB1 from inside a Control Container
       Catch ex As InvalidOperationException
 
@@ -2112,10 +2122,9 @@ Public Class CommunicationFactory
     Public Shared Function LoadUserSettingsFromTempFile(ByVal iFile As String) As UserSettings
 
       Dim lSerializer As New Xml.Serialization.XmlSerializer(GetType(UserSettings))
+      Dim lFileStream As FileStream
 
       Try
-
-        Dim lFileStream As FileStream
 
         lFileStream = File.OpenRead(iFile)
         ' On any failure the function returns a default UserSettings with every flag False.
@@ -2127,6 +2136,7 @@ Public Class CommunicationFactory
       Catch ex As Exception
 
         Trace.WriteLine("CommunicationFactory.UserSettings.LoadUserSettingsFromTempFile: " & ex.Message)
+        If lFileStream IsNot Nothing Then lFileStream.Close()
 
       End Try
 
@@ -2166,8 +2176,8 @@ Public Class CommunicationFactory
       RSR_XLS_RFCrfc.Init()
 
     Catch ex As Exception
+      ' Traced only: a rethrow on this thread would end the whole process.
       Trace.WriteLine("CommunicationFactory.DoInitThreaded: " & ex.Message)
-      Throw ex
     End Try
 
   End Sub

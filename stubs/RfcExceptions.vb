@@ -1,6 +1,6 @@
 ' Stand-in for the RFC connector (SAP.Middleware.Connector): the exception types a caller can
-' meet. Connection-level errors derive from RfcBaseException, errors raised by the partner
-' (ABAP, logon, missing function ...) from RfcAbapBaseException.
+' meet, all derived from RfcBaseException; errors raised by the partner (ABAP, logon, missing
+' function ...) from RfcAbapBaseException below it.
 Namespace SAP.Middleware.Connector
 
     Public Class RfcBaseException
@@ -60,7 +60,7 @@ Namespace SAP.Middleware.Connector
     End Class
 
     Public Class RfcAbapBaseException
-        Inherits Exception
+        Inherits RfcBaseException
         Public Sub New(ByVal iMessage As String)
             MyBase.New(iMessage)
         End Sub

@@ -92,6 +92,14 @@ Public Class ConnectionTests
         Assert.NotNull(mShown)
         Assert.False(CommunicationFactory.Connected)
         Assert.Null(CommunicationFactory.SAPConnection)
+        ' A back end whose system information fails: the back end is blamed and no connection is left.
+        TestBackend.Reply("RSR_NET_INTERFACE.GET_SYSTEM_INFORMATION", "<REPLY exception=""SYSTEM_FAILURE""/>")
+        lWrong("PASSWD") = TestBackend.Password
+        Dim lBackEndError As Boolean
+        Assert.Null(AnswerDialog(lWrong, Function() CommunicationFactory.LogOn(IntPtr.Zero, False, False, lBackEndError)))
+        Assert.True(lBackEndError)
+        Assert.False(CommunicationFactory.Connected)
+        Assert.Null(CommunicationFactory.SAPConnection)
     End Sub
 
 #End Region
@@ -169,6 +177,8 @@ Public Class ConnectionTests
     <Fact>
     Public Sub ServerSupportPackage_AsksBackEndOnceForSapBw()
         TestBackend.UseData()
+        ' a release that sends no property bag
+        TestBackend.Reply("RSR_NET_INTERFACE.GET_SYSTEM_INFORMATION", "<REPLY><E_OUTPUT>&lt;MEMBERS&gt;&lt;SERVER_VERSION&gt;70000&lt;/SERVER_VERSION&gt;&lt;SYSID&gt;BWT&lt;/SYSID&gt;&lt;/MEMBERS&gt;</E_OUTPUT></REPLY>")
         Assert.True(TestBackend.LogOn())
         TestBackend.Reply("SCSI_GET_SYSTEM_INFO", "<REPLY><E_T_CVERS><item><COMPONENT>SAP_BASIS</COMPONENT><EXTRELEASE>0010</EXTRELEASE></item><item><COMPONENT>SAP_BW</COMPONENT><EXTRELEASE>0012</EXTRELEASE></item></E_T_CVERS></REPLY>")
         Assert.Equal(12, CommunicationFactory.SAPConnection.ServerSupportPackage)

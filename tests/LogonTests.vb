@@ -91,11 +91,22 @@ Public Class LogonTests
         Assert.Null(CommunicationFactory.SAPConnection)
 
         ' LogOn4CrystalReports by SNC reports its connection, with its own destination settings
-        Assert.True(CommunicationFactory.LogOn4CrystalReports(False, TestBackend.User, "BWT", "localhost", 0, "001", "EN", "p:CN=BWT", "9", "1100", "", ""))
+        ' (and takes the empty router "/H/" as no router)
+        Assert.True(CommunicationFactory.LogOn4CrystalReports(False, TestBackend.User, "BWT", "localhost", 0, "001", "EN", "p:CN=BWT", "9", "1100", "", "/H/"))
         Assert.True(CommunicationFactory.Connected)
         Dim lDestination As RfcDestination = CommunicationFactory.SAPConnection.GetNCoDestination()
         Assert.Equal({"BEx4CR", "1100"}, {lDestination.Parameters("NAME"), lDestination.Codepage})
+        Assert.False(lDestination.Parameters.ContainsKey("SAPROUTER"))
         Assert.Equal("BWT", CommunicationFactory.SAPConnection.BWSystem)
+
+        ' system information failing after the destination: Nothing, the back end blamed, no connection left
+        TestBackend.Reply("RSR_NET_INTERFACE.GET_SYSTEM_INFORMATION", "<REPLY exception=""SYSTEM_FAILURE""/>")
+        Dim lBackEndError As Boolean
+        Dim lParameters As New BExRfcConfigParameters From {{"USER", TestBackend.User}, {"PASSWD", TestBackend.Password}, {"ASHOST", "localhost"}}
+        Assert.Null(CommunicationFactory.LogOn(lParameters, False, False, lBackEndError))
+        Assert.True(lBackEndError)
+        Assert.False(CommunicationFactory.Connected)
+        Assert.Null(CommunicationFactory.SAPConnection)
     End Sub
 
     ''' <summary>Job 3: log off ends the context, unregisters the session provider and tells the subscribers.</summary>

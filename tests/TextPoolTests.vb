@@ -126,6 +126,12 @@ Public Class TextPoolTests
         Assert.Equal("Log On (new)", BExTextPool.BWText("LOGON", "Default"))
         Assert.Equal("", SentTextsCommand().Element("KEY").Value)
         Assert.True(CacheFileHolds("DA", "Log On (new)"))
+        ' A 3.x server hands its texts over at logon: they, not the outdated file, are read.
+        CommunicationFactory.LogOff()
+        File.WriteAllText(CacheFile("DA", "_Version.txt"), "20")
+        Dim lTexts30 As New RZX0.RSZ_X_CONTROL_TEXTTable From {New RZX0.RSZ_X_CONTROL_TEXT With {.TARGETID = "LOGON", .CAPTION = "Log On 3.x"}}
+        Assert.True(BExTextPool.CheckAfterLogin("30B", "DA", lTexts30))
+        Assert.Equal("Log On 3.x", BExTextPool.BWText("LOGON", "Default"))
     End Sub
 
 End Class

@@ -52,7 +52,7 @@ Public Class UrlTests
         Assert.Equal("XLADESIGNGRID", lCommand.Element("TOPIC").Value)
         TestBackend.Reply("RSR_NET_INTERFACE.DOCU_URL", "<REPLY><E_OUTPUT></E_OUTPUT></REPLY>")
         Assert.Equal("http://help.example/bw?&topic=grid", BExURLServices.GetDocuUrl(BExURLServices.BExTopic.XLADesignGrid))
-        Assert.Equal("http:\\www.bi-vendor.example", BExURLServices.GetDocuUrl(BExURLServices.BExTopic.SELGeneral))
+        Assert.Equal("http://www.bi-vendor.example", BExURLServices.GetDocuUrl(BExURLServices.BExTopic.SELGeneral))
         Assert.Equal("SELGENERAL", XElement.Parse(TestBackend.Received("RSR_NET_INTERFACE.DOCU_URL").Element("I_INPUT").Value).Element("TOPIC").Value)
         Assert.Equal("http://localhost:50000/webdynpro/logon/logonServlet?redirectURL=%2Fwebdynpro%2Fdispatcher%2Fsap.com%2Fbi%7Eplan%7Eworkbench1%2FModeler", BExURLServices.PlanningWorkbenchUrl)
     End Sub
