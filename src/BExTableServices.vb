@@ -33,12 +33,14 @@ Public Class BExTableServices
             Dim cPath As String = Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Export.html")
             Dim sw As StreamWriter = File.CreateText(cPath)
 
-            sw.WriteLine(Table2HTML_GetHeader())
-            sw.WriteLine(Table2HTML_int(itTable))
-            sw.WriteLine("<br><br>")
-            sw.WriteLine(Table2HTML_GetFooter(iHeaderText))
-
-            sw.Close()
+            Try
+                sw.WriteLine(Table2HTML_GetHeader())
+                sw.WriteLine(Table2HTML_int(itTable))
+                sw.WriteLine("<br><br>")
+                sw.WriteLine(Table2HTML_GetFooter(iHeaderText))
+            Finally
+                sw.Close()
+            End Try
             Return Replace(cPath, "'", "\""")
         End If
     End Function
@@ -54,22 +56,24 @@ Public Class BExTableServices
             Dim cStreamWriter As StreamWriter
             cStreamWriter = File.CreateText(cPath)
 
-            cStreamWriter.WriteLine(Table2HTML_GetHeader())
+            Try
+                cStreamWriter.WriteLine(Table2HTML_GetHeader())
 
-            Dim de As DictionaryEntry
-            Dim itTable As CollectionBase, cTableName As String
-            For Each de In iTables
-                ' Values must derive from CollectionBase. Entries that are not lists are skipped.
-                If TypeOf de.Value Is IList Then
-                    itTable = CType(de.Value, CollectionBase)
-                    cTableName = de.Key.ToString()
-                    cStreamWriter.WriteLine(Table2HTML_int(itTable, cTableName))
-                End If
-            Next
+                Dim de As DictionaryEntry
+                Dim itTable As CollectionBase, cTableName As String
+                For Each de In iTables
+                    ' Values must derive from CollectionBase. Entries that are not lists are skipped.
+                    If TypeOf de.Value Is IList Then
+                        itTable = CType(de.Value, CollectionBase)
+                        cTableName = de.Key.ToString()
+                        cStreamWriter.WriteLine(Table2HTML_int(itTable, cTableName))
+                    End If
+                Next
 
-            cStreamWriter.WriteLine(Table2HTML_GetFooter(iHeaderText))
-
-            cStreamWriter.Close()
+                cStreamWriter.WriteLine(Table2HTML_GetFooter(iHeaderText))
+            Finally
+                cStreamWriter.Close()
+            End Try
             Return Replace(cPath, "'", "\""")
         End If
     End Function
@@ -187,9 +191,12 @@ Public Class BExTableServices
 
         ' Cuts the trailing "</TH><TH nowrap>" (5 + 11 = 16 characters) left by the header loop
         ' and closes the row instead. For example, "<TR><TH nowrap>A</TH><TH nowrap>" becomes
-        ' "<TR><TH nowrap>A</TH></TR>". With no rows the header is only 15 characters long and
-        ' Left receives -1, so an unnamed table must not be empty.
-        cMainHead = Left(cMainHead, Len(cMainHead) - 16) & "</TH></TR>" & vbCrLf
+        ' "<TR><TH nowrap>A</TH></TR>". With no rows there are no names, so there is no header row.
+        If iRow > 0 Then
+            cMainHead = Left(cMainHead, Len(cMainHead) - 16) & "</TH></TR>" & vbCrLf
+        Else
+            cMainHead = ""
+        End If
 
         cMainStr += cMainHead
         cMainStr = cMainStr + cTableBody + vbCrLf & "</TABLE>" & "<br><br>"
@@ -542,10 +549,10 @@ Label_End:
         For Each cDR In cDT.Rows
             cStructure = Activator.CreateInstance(iStructureType)
             For iIndex = 0 To cDT.Columns.Count - 1
-                If aIndexLookupSDT(iIndex) >= 0 Then
-                    ' The DataRow value is passed unconverted. SetValue throws if its type does
-                    ' not fit the property.
-                    cProperties(aIndexLookupSDT(iIndex)).SetValue(cStructure, cDR(iIndex), Nothing)
+                ' A missing element (DBNull) leaves the property's default. A file without a
+                ' schema holds text only, so each value is converted to the property's type.
+                If aIndexLookupSDT(iIndex) >= 0 And Not IsDBNull(cDR(iIndex)) Then
+                    cProperties(aIndexLookupSDT(iIndex)).SetValue(cStructure, Convert.ChangeType(cDR(iIndex), cProperties(aIndexLookupSDT(iIndex)).PropertyType), Nothing)
                 End If
             Next iIndex
             ' Rows are appended; cTable is not cleared first.
@@ -592,7 +599,9 @@ Label_End:
             Case "RSZ_X_UID_SERVERTable"
                 Return New com.sap.bi.et.Communication.RZX0.RSZ_X_UID_SERVERTable
             Case Else
-                Debugger.Break()
+                If System.Diagnostics.Debugger.IsAttached Then
+                    System.Diagnostics.Debugger.Break()
+                End If
                 Return Nothing
         End Select
 
@@ -785,120 +794,122 @@ Label_End:
 
             Dim cSR As StreamReader = File.OpenText(cPath)
 
-            cLineHead = cSR.ReadLine()               ' Header 1 line to get the structure (ltSTST)
+            Try
+                cLineHead = cSR.ReadLine()               ' Header 1 line to get the structure (ltSTST)
 
-            cSR.ReadLine()
-            cSR.ReadLine()
+                cSR.ReadLine()
+                cSR.ReadLine()
 
-            Dim cLine As String = cSR.ReadLine()    ' Jump to 4. line for getting the fields (aST)
+                Dim cLine As String = cSR.ReadLine()    ' Jump to 4. line for getting the fields (aST)
 
-            cToks = cLineHead.Split(mcSeparator)
-            ' The field count comes only from a header whose first token is this marker. Otherwise
-            ' iFields stays 0, no fields are read, and each data line still adds one default
-            ' structure.
-            If cToks(0) = "=*-*-*-*=" Then
-                ' Zeitpunkt ist der = das letzte, dann puffern und struktur und Zahl aufzaehlen
-                Dim cLength As String, cBlanks As String, cFields As String, iFixLength As Integer
-                cLength = cToks(1)
-                cBlanks = cToks(2)
-                ' Val returns 0 for non-numeric text.
-                iFixLength = Val(cToks(3))
-                iFields = Val(cToks(4))
-            End If
+                cToks = cLineHead.Split(mcSeparator)
+                ' The field count comes only from a header whose first token is this marker. Otherwise
+                ' iFields stays 0, no fields are read, and each data line still adds one default
+                ' structure.
+                If cToks(0) = "=*-*-*-*=" Then
+                    ' Zeitpunkt ist der = das letzte, dann puffern und struktur und Zahl aufzaehlen
+                    Dim cLength As String, cBlanks As String, cFields As String, iFixLength As Integer
+                    cLength = cToks(1)
+                    cBlanks = cToks(2)
+                    ' Val returns 0 for non-numeric text.
+                    iFixLength = Val(cToks(3))
+                    iFields = Val(cToks(4))
+                End If
 
-            ' Existing rows are dropped before reading. TableFromXML appends instead.
-            ctTable.Clear()
+                ' Existing rows are dropped before reading. TableFromXML appends instead.
+                ctTable.Clear()
 
-            ' Puffer für eine Struktur, aber diesmal mit Typinfos für die Property-Werte
-            Dim cStructure As Object = Activator.CreateInstance(iStructureType)
+                ' Puffer für eine Struktur, aber diesmal mit Typinfos für die Property-Werte
+                Dim cStructure As Object = Activator.CreateInstance(iStructureType)
 
-            ' Liste der Properties der neu gebildeten Structure
-            Dim cProperties() As System.Reflection.PropertyInfo = iStructureType.GetProperties()
-            Dim cPropertyInfo As System.Reflection.PropertyInfo     ' Property der zu befüllenden Struktur (für setValue)
-            Dim cPropertyType As Type       ' Type des Properties
+                ' Liste der Properties der neu gebildeten Structure
+                Dim cProperties() As System.Reflection.PropertyInfo = iStructureType.GetProperties()
+                Dim cPropertyInfo As System.Reflection.PropertyInfo     ' Property der zu befüllenden Struktur (für setValue)
+                Dim cPropertyType As Type       ' Type des Properties
 
-            ReDim aIndexLookupSDT(iFields)  ' Lookup-Table for Move ABAP => Structure
-            ' 1. Feldliste aufbereiten
+                ReDim aIndexLookupSDT(iFields)  ' Lookup-Table for Move ABAP => Structure
+                ' 1. Feldliste aufbereiten
 
-            Dim cToksHead() As String    ' Toks für die Feldliste (4. Zeile im File)
-            cToksHead = cLine.Split(mcSeparator)        ' zu füllende Felder
-            Dim cColumnName, cChanged As String             ' Feldname und ein Marker für die geänderten Inhalte
+                Dim cToksHead() As String    ' Toks für die Feldliste (4. Zeile im File)
+                cToksHead = cLine.Split(mcSeparator)        ' zu füllende Felder
+                Dim cColumnName, cChanged As String             ' Feldname und ein Marker für die geänderten Inhalte
 
-            Dim bResult As Boolean
+                Dim bResult As Boolean
 
-            ' structure loop for lookup
-            For iIndex = 0 To iFields - 1
-                ' The fourth line must hold at least iFields tokens, or this index is out of
-                ' range.
-                cColumnName = cToksHead(iIndex)     ' ermitteln des Feldnamens
-                aIndexLookupSDT(iIndex) = -1        ' Diese Struktur als fehlende markieren
-
-                For iIndexProp = 0 To cProperties.Length - 1
-                    If cProperties(iIndexProp).Name = cColumnName Then
-                        aIndexLookupSDT(iIndex) = iIndexProp
-                        Exit For
-                    End If
-                Next iIndexProp
-
-            Next iIndex
-
-            ' 2. Alle Zeilen lesen
-
-            Dim cLLine As String = cSR.ReadLine()
-
-            ' Abarbeitung einer Zeile
-            Do While Not cLLine Is Nothing
-                cStructure = Activator.CreateInstance(iStructureType)
-
+                ' structure loop for lookup
                 For iIndex = 0 To iFields - 1
-                    ' Verteiler für die einzelnen Felder verschiedener Datentypen
-                    cVal = TokenGet(cLLine)     ' get next token
+                    ' The fourth line must hold at least iFields tokens, or this index is out of
+                    ' range.
+                    cColumnName = cToksHead(iIndex)     ' ermitteln des Feldnamens
+                    aIndexLookupSDT(iIndex) = -1        ' Diese Struktur als fehlende markieren
 
-                    ' Wenn das feld irgendwie existiert, dann darauf speichern
-                    If aIndexLookupSDT(iIndex) >= 0 Then
-                        cPropertyInfo = cProperties(aIndexLookupSDT(iIndex))
-                        cPropertyType = cPropertyInfo.PropertyType
-                        ' Only String and Int32 properties are filled. Properties of any other
-                        ' type keep their default values.
-                        If cPropertyType Is System.Type.GetType("System.String") Then
-                            cPropertyInfo.SetValue(cStructure, cVal, Nothing)
-                        ElseIf cPropertyType Is System.Type.GetType("System.Int32") Then
-                            ' CType throws InvalidCastException for text that is not numeric,
-                            ' including an empty field.
-                            cPropertyInfo.SetValue(cStructure, CType(cVal, Integer), Nothing)
-                        Else
-                            If System.Diagnostics.Debugger.IsAttached Then
-                                System.Diagnostics.Debugger.Break()
-                            End If
+                    For iIndexProp = 0 To cProperties.Length - 1
+                        If cProperties(iIndexProp).Name = cColumnName Then
+                            aIndexLookupSDT(iIndex) = iIndexProp
+                            Exit For
                         End If
-                    End If
+                    Next iIndexProp
 
                 Next iIndex
 
-                DirectCast(ctTable, IList).Add(cStructure)
+                ' 2. Alle Zeilen lesen
 
-                ' lesen der nächsten Zeile
-                cLLine = cSR.ReadLine()
-            Loop
+                Dim cLLine As String = cSR.ReadLine()
 
-            ' delete table, if empty
-            If ctTable.Count = 1 Then
+                ' Abarbeitung einer Zeile
+                Do While Not cLLine Is Nothing
+                    cStructure = Activator.CreateInstance(iStructureType)
 
-                Dim bEmpty As Boolean = True
-                For Each cStructure In ctTable
-                    If cProperties(0).GetValue(cStructure, Nothing).ToString <> "" Then
-                        bEmpty = False
-                        Exit For
+                    For iIndex = 0 To iFields - 1
+                        ' Verteiler für die einzelnen Felder verschiedener Datentypen
+                        cVal = TokenGet(cLLine)     ' get next token
+
+                        ' Wenn das feld irgendwie existiert, dann darauf speichern
+                        If aIndexLookupSDT(iIndex) >= 0 Then
+                            cPropertyInfo = cProperties(aIndexLookupSDT(iIndex))
+                            cPropertyType = cPropertyInfo.PropertyType
+                            ' Only String and Int32 properties are filled. Properties of any other
+                            ' type keep their default values.
+                            If cPropertyType Is System.Type.GetType("System.String") Then
+                                cPropertyInfo.SetValue(cStructure, cVal, Nothing)
+                            ElseIf cPropertyType Is System.Type.GetType("System.Int32") Then
+                                ' CType throws InvalidCastException for text that is not numeric,
+                                ' including an empty field.
+                                cPropertyInfo.SetValue(cStructure, CType(cVal, Integer), Nothing)
+                            Else
+                                If System.Diagnostics.Debugger.IsAttached Then
+                                    System.Diagnostics.Debugger.Break()
+                                End If
+                            End If
+                        End If
+
+                    Next iIndex
+
+                    DirectCast(ctTable, IList).Add(cStructure)
+
+                    ' lesen der nächsten Zeile
+                    cLLine = cSR.ReadLine()
+                Loop
+
+                ' delete table, if empty
+                If ctTable.Count = 1 Then
+
+                    Dim bEmpty As Boolean = True
+                    For Each cStructure In ctTable
+                        If cProperties(0).GetValue(cStructure, Nothing).ToString <> "" Then
+                            bEmpty = False
+                            Exit For
+                        End If
+                    Next cStructure
+
+                    If bEmpty Then
+                        ctTable.Clear()
                     End If
-                Next cStructure
 
-                If bEmpty Then
-                    ctTable.Clear()
                 End If
-
-            End If
-
-            cSR.Close()
+            Finally
+                cSR.Close()
+            End Try
 
         End If
 

@@ -83,12 +83,12 @@ Friend Class RSBOLAP_BICS_CONSUMERrfc
         ' Any returned value other than "X", including "" and Nothing, becomes False.
         eHasInputVariables = (localIntHasInputVariables = "X")
         eRequiresVariableInput = (localIntRequiresVariableInput = "X")
-        localMS = New MemoryStream(localBINTEMPLATEDEFINITION)
 
         If Not localBINTEMPLATEDEFINITION Is Nothing Then
             ' Non-empty bytes are parsed as XML; an empty array gives Nothing instead of an empty
             ' document.
             If localBINTEMPLATEDEFINITION.Length > 0 Then
+                localMS = New MemoryStream(localBINTEMPLATEDEFINITION)
                 localQueryview.Load(localMS)
             Else
                 localQueryview = Nothing

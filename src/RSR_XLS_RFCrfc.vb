@@ -193,7 +193,7 @@ Friend Class RSR_XLS_RFCrfc
         ' offset advances by Clustd.Length. The two agree only while every returned row holds 2886
         ' bytes.
         If eRaw Is Nothing OrElse eRaw.Length < 1 Then
-            eRaw = New Byte(2886 * ctBinary.Count) {}
+            eRaw = New Byte(2886 * ctBinary.Count - 1) {}
             For Each binarys In ctBinary
                 System.Buffer.BlockCopy(binarys.Clustd, 0, eRaw, MaxX, 2886)
                 MaxX = MaxX + binarys.Clustd.Length

@@ -15,7 +15,7 @@ Public Class RS_BEX_REPORT_RFCrfc
 	''' <summary>
 	'''  The FUGR wrapper class
 	''' </summary>
-	Private Shared mFUGR As New BExGeneratedRS_BEX_REPORT
+	Private mFUGR As New BExGeneratedRS_BEX_REPORT
 
 	''' <summary>
 	''' Provides access to the function group which implements the FMs
@@ -23,8 +23,7 @@ Public Class RS_BEX_REPORT_RFCrfc
 	''' <value>mFUGR</value>
 	''' <returns>mFUGR</returns>
 	Private Function pFUGR() As BExGeneratedRS_BEX_REPORT
-		' mFUGR is Shared, so every instance returns the same wrapper, and a destination set
-		' through any instance applies to all of them.
+		' Each instance has its own wrapper, so it calls the destination of its own connection.
 		Return mFUGR
 	End Function
 

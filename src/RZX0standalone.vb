@@ -6,7 +6,7 @@
 Public Class RZX0standalone
     Implements IRZX0
     Sub InitPrepare() Implements IRZX0.InitPrepare
-        Dim tmp As RZX0.RSZ_X_IOBJ_CMPTable
+        Dim tmp As New RZX0.RSZ_X_IOBJ_CMPTable
         tmp.Clear()
     End Sub
     ''' <summary>

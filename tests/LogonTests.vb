@@ -163,6 +163,7 @@ Public Class LogonTests
             Assert.Equal(String.Join(" ", Enumerable.Repeat(cNo, 10)), Kinds(10))
             CommunicationFactory.SetCommunicationMethod(CommunicationFactory.BExCommunicationMethod.Standalone)
             Assert.Equal("RZX0standalone RZX2standalone Nothing RRXWSstandalone" & String.Concat(Enumerable.Repeat(" " & cNo, 6)), Kinds(10))
+            CommunicationFactory.RZX0.InitPrepare()
         Finally
             CommunicationFactory.SetCommunicationMethod(CommunicationFactory.BExCommunicationMethod.NCo3)
         End Try

@@ -122,6 +122,14 @@ Public Class RepositoryTests
         Assert.Equal("X", lReceived.Element("I_APPLY_SAMPLE_VARIABLES").Value)
         Dim lSent As XElement = lReceived.Element("I_T_SERVICE_DESC_PROPERTIES").Elements("item").Single()
         Assert.Equal({"VIEW", "Q1"}, {lSent.Element("NAME").Value, lSent.Element("VALUE").Value})
+
+        ' Each instance calls the system of its own connection.
+        Dim lOwn As New RS_BEX_REPORT_RFCrfc With {.SAPConnection = CommunicationFactory.SAPConnection}
+        Assert.True(CommunicationFactory.LogOnFromVBA(False, TestBackend.User, TestBackend.Password, "BWT", "localhost", 0, "002", "EN", "", ""))
+        Dim lOther As New RS_BEX_REPORT_RFCrfc With {.SAPConnection = CommunicationFactory.SAPConnection}
+        TestBackend.Reply("RS_BEX_REPORT_BICS_XML_GET", "<REPLY><E_MAX_MSG_TYPE>$CLIENT</E_MAX_MSG_TYPE></REPLY>")
+        lOwn.GET_Serialized_Queryview("Q1", "VIEW", lMaxType, Nothing, True)
+        Assert.Equal("001", lMaxType)
     End Sub
 
     <Fact>

@@ -41,6 +41,11 @@ Public Class TableServicesTests
         Dim lReadSingle As New RSZ_X_ELTDIRTable
         BExTableServices.TableFromXML(lFolder, "EltDir", "RSZ_X_ELTDIR", lReadSingle, GetType(RSZ_X_ELTDIR))
         Assert.Equal({"E1", "E2"}, lReadSingle.Cast(Of RSZ_X_ELTDIR).Select(Function(r) r.ELTUID))
+        ' A row without an element keeps that field's default.
+        File.WriteAllText(Path.Combine(lFolder, "Part.xml"), "<Tables><RSZ_X_ELTDIR><ELTUID>E3</ELTUID><DEFTP>SEL</DEFTP></RSZ_X_ELTDIR><RSZ_X_ELTDIR><ELTUID>E4</ELTUID></RSZ_X_ELTDIR></Tables>")
+        Dim lPart As New RSZ_X_ELTDIRTable
+        BExTableServices.TableFromXML(lFolder, "Part", "RSZ_X_ELTDIR", lPart, GetType(RSZ_X_ELTDIR))
+        Assert.Equal({"E3", "SEL", "E4", ""}, {lPart(0).ELTUID, lPart(0).DEFTP, lPart(1).ELTUID, lPart(1).DEFTP})
 
         ' One row of a one-field type stays; a blank one is dropped.
         Dim lCalcHeader As String = "=*-*-*-*=" & vbTab & "0" & vbTab & "0" & vbTab & "0" & vbTab & "1" & vbCrLf & "RSZ_X_CALC" & vbCrLf & vbCrLf & "ELTUID" & vbCrLf
@@ -60,6 +65,8 @@ Public Class TableServicesTests
         Assert.Contains("XRefTable", lPage)
         Assert.Contains("REP", lPage)
         Assert.Contains("S2", lPage)
+        ' An empty table gives a complete page.
+        Assert.Contains("</HTML>", File.ReadAllText(BExTableServices.Table2HTML(New RSZ_X_ELTDIRTable)))
         Directory.Delete(lFolder, True)
     End Sub
 
