@@ -794,122 +794,120 @@ Label_End:
 
             Dim cSR As StreamReader = File.OpenText(cPath)
 
-            Try
-                cLineHead = cSR.ReadLine()               ' Header 1 line to get the structure (ltSTST)
+            cLineHead = cSR.ReadLine()               ' Header 1 line to get the structure (ltSTST)
 
-                cSR.ReadLine()
-                cSR.ReadLine()
+            cSR.ReadLine()
+            cSR.ReadLine()
 
-                Dim cLine As String = cSR.ReadLine()    ' Jump to 4. line for getting the fields (aST)
+            Dim cLine As String = cSR.ReadLine()    ' Jump to 4. line for getting the fields (aST)
 
-                cToks = cLineHead.Split(mcSeparator)
-                ' The field count comes only from a header whose first token is this marker. Otherwise
-                ' iFields stays 0, no fields are read, and each data line still adds one default
-                ' structure.
-                If cToks(0) = "=*-*-*-*=" Then
-                    ' Zeitpunkt ist der = das letzte, dann puffern und struktur und Zahl aufzaehlen
-                    Dim cLength As String, cBlanks As String, cFields As String, iFixLength As Integer
-                    cLength = cToks(1)
-                    cBlanks = cToks(2)
-                    ' Val returns 0 for non-numeric text.
-                    iFixLength = Val(cToks(3))
-                    iFields = Val(cToks(4))
-                End If
+            cToks = cLineHead.Split(mcSeparator)
+            ' The field count comes only from a header whose first token is this marker. Otherwise
+            ' iFields stays 0, no fields are read, and each data line still adds one default
+            ' structure.
+            If cToks(0) = "=*-*-*-*=" Then
+                ' Zeitpunkt ist der = das letzte, dann puffern und struktur und Zahl aufzaehlen
+                Dim cLength As String, cBlanks As String, cFields As String, iFixLength As Integer
+                cLength = cToks(1)
+                cBlanks = cToks(2)
+                ' Val returns 0 for non-numeric text.
+                iFixLength = Val(cToks(3))
+                iFields = Val(cToks(4))
+            End If
 
-                ' Existing rows are dropped before reading. TableFromXML appends instead.
-                ctTable.Clear()
+            ' Existing rows are dropped before reading. TableFromXML appends instead.
+            ctTable.Clear()
 
-                ' Puffer für eine Struktur, aber diesmal mit Typinfos für die Property-Werte
-                Dim cStructure As Object = Activator.CreateInstance(iStructureType)
+            ' Puffer für eine Struktur, aber diesmal mit Typinfos für die Property-Werte
+            Dim cStructure As Object = Activator.CreateInstance(iStructureType)
 
-                ' Liste der Properties der neu gebildeten Structure
-                Dim cProperties() As System.Reflection.PropertyInfo = iStructureType.GetProperties()
-                Dim cPropertyInfo As System.Reflection.PropertyInfo     ' Property der zu befüllenden Struktur (für setValue)
-                Dim cPropertyType As Type       ' Type des Properties
+            ' Liste der Properties der neu gebildeten Structure
+            Dim cProperties() As System.Reflection.PropertyInfo = iStructureType.GetProperties()
+            Dim cPropertyInfo As System.Reflection.PropertyInfo     ' Property der zu befüllenden Struktur (für setValue)
+            Dim cPropertyType As Type       ' Type des Properties
 
-                ReDim aIndexLookupSDT(iFields)  ' Lookup-Table for Move ABAP => Structure
-                ' 1. Feldliste aufbereiten
+            ReDim aIndexLookupSDT(iFields)  ' Lookup-Table for Move ABAP => Structure
+            ' 1. Feldliste aufbereiten
 
-                Dim cToksHead() As String    ' Toks für die Feldliste (4. Zeile im File)
-                cToksHead = cLine.Split(mcSeparator)        ' zu füllende Felder
-                Dim cColumnName, cChanged As String             ' Feldname und ein Marker für die geänderten Inhalte
+            Dim cToksHead() As String    ' Toks für die Feldliste (4. Zeile im File)
+            cToksHead = cLine.Split(mcSeparator)        ' zu füllende Felder
+            Dim cColumnName, cChanged As String             ' Feldname und ein Marker für die geänderten Inhalte
 
-                Dim bResult As Boolean
+            Dim bResult As Boolean
 
-                ' structure loop for lookup
+            ' structure loop for lookup
+            For iIndex = 0 To iFields - 1
+                ' The fourth line must hold at least iFields tokens, or this index is out of
+                ' range.
+                cColumnName = cToksHead(iIndex)     ' ermitteln des Feldnamens
+                aIndexLookupSDT(iIndex) = -1        ' Diese Struktur als fehlende markieren
+
+                For iIndexProp = 0 To cProperties.Length - 1
+                    If cProperties(iIndexProp).Name = cColumnName Then
+                        aIndexLookupSDT(iIndex) = iIndexProp
+                        Exit For
+                    End If
+                Next iIndexProp
+
+            Next iIndex
+
+            ' 2. Alle Zeilen lesen
+
+            Dim cLLine As String = cSR.ReadLine()
+
+            ' Abarbeitung einer Zeile
+            Do While Not cLLine Is Nothing
+                cStructure = Activator.CreateInstance(iStructureType)
+
                 For iIndex = 0 To iFields - 1
-                    ' The fourth line must hold at least iFields tokens, or this index is out of
-                    ' range.
-                    cColumnName = cToksHead(iIndex)     ' ermitteln des Feldnamens
-                    aIndexLookupSDT(iIndex) = -1        ' Diese Struktur als fehlende markieren
+                    ' Verteiler für die einzelnen Felder verschiedener Datentypen
+                    cVal = TokenGet(cLLine)     ' get next token
 
-                    For iIndexProp = 0 To cProperties.Length - 1
-                        If cProperties(iIndexProp).Name = cColumnName Then
-                            aIndexLookupSDT(iIndex) = iIndexProp
-                            Exit For
+                    ' Wenn das feld irgendwie existiert, dann darauf speichern
+                    If aIndexLookupSDT(iIndex) >= 0 Then
+                        cPropertyInfo = cProperties(aIndexLookupSDT(iIndex))
+                        cPropertyType = cPropertyInfo.PropertyType
+                        ' Only String and Int32 properties are filled. Properties of any other
+                        ' type keep their default values.
+                        If cPropertyType Is System.Type.GetType("System.String") Then
+                            cPropertyInfo.SetValue(cStructure, cVal, Nothing)
+                        ElseIf cPropertyType Is System.Type.GetType("System.Int32") Then
+                            ' CType throws InvalidCastException for text that is not numeric,
+                            ' including an empty field.
+                            cPropertyInfo.SetValue(cStructure, CType(cVal, Integer), Nothing)
+                        Else
+                            If System.Diagnostics.Debugger.IsAttached Then
+                                System.Diagnostics.Debugger.Break()
+                            End If
                         End If
-                    Next iIndexProp
+                    End If
 
                 Next iIndex
 
-                ' 2. Alle Zeilen lesen
+                DirectCast(ctTable, IList).Add(cStructure)
 
-                Dim cLLine As String = cSR.ReadLine()
+                ' lesen der nächsten Zeile
+                cLLine = cSR.ReadLine()
+            Loop
 
-                ' Abarbeitung einer Zeile
-                Do While Not cLLine Is Nothing
-                    cStructure = Activator.CreateInstance(iStructureType)
+            ' delete table, if empty
+            If ctTable.Count = 1 Then
 
-                    For iIndex = 0 To iFields - 1
-                        ' Verteiler für die einzelnen Felder verschiedener Datentypen
-                        cVal = TokenGet(cLLine)     ' get next token
-
-                        ' Wenn das feld irgendwie existiert, dann darauf speichern
-                        If aIndexLookupSDT(iIndex) >= 0 Then
-                            cPropertyInfo = cProperties(aIndexLookupSDT(iIndex))
-                            cPropertyType = cPropertyInfo.PropertyType
-                            ' Only String and Int32 properties are filled. Properties of any other
-                            ' type keep their default values.
-                            If cPropertyType Is System.Type.GetType("System.String") Then
-                                cPropertyInfo.SetValue(cStructure, cVal, Nothing)
-                            ElseIf cPropertyType Is System.Type.GetType("System.Int32") Then
-                                ' CType throws InvalidCastException for text that is not numeric,
-                                ' including an empty field.
-                                cPropertyInfo.SetValue(cStructure, CType(cVal, Integer), Nothing)
-                            Else
-                                If System.Diagnostics.Debugger.IsAttached Then
-                                    System.Diagnostics.Debugger.Break()
-                                End If
-                            End If
-                        End If
-
-                    Next iIndex
-
-                    DirectCast(ctTable, IList).Add(cStructure)
-
-                    ' lesen der nächsten Zeile
-                    cLLine = cSR.ReadLine()
-                Loop
-
-                ' delete table, if empty
-                If ctTable.Count = 1 Then
-
-                    Dim bEmpty As Boolean = True
-                    For Each cStructure In ctTable
-                        If cProperties(0).GetValue(cStructure, Nothing).ToString <> "" Then
-                            bEmpty = False
-                            Exit For
-                        End If
-                    Next cStructure
-
-                    If bEmpty Then
-                        ctTable.Clear()
+                Dim bEmpty As Boolean = True
+                For Each cStructure In ctTable
+                    If cProperties(0).GetValue(cStructure, Nothing).ToString <> "" Then
+                        bEmpty = False
+                        Exit For
                     End If
+                Next cStructure
 
+                If bEmpty Then
+                    ctTable.Clear()
                 End If
-            Finally
-                cSR.Close()
-            End Try
+
+            End If
+
+            cSR.Close()
 
         End If
 
