@@ -384,8 +384,8 @@ Public Class CommunicationFactory
     If iTicket <> "" And iSNCName <> "" Then
       SetNCoRfcConfigParameters(psNCoRfcConfigParameters, "SNC_SSO", "0")
     End If
-    ' A router string that is empty or exactly "/H/" leaves SAPROUTER unset.
-    If iRouter <> "/H/" And iRouter <> "" Then
+    ' A router string that is empty or exactly "/H/" or "/H" leaves SAPROUTER unset.
+    If iRouter <> "/H/" And iRouter <> "/H" And iRouter <> "" Then
       SetNCoRfcConfigParameters(psNCoRfcConfigParameters, "SAPROUTER", iRouter)
     End If
 

@@ -37,7 +37,7 @@ Public Class LogonTests
         AddHandler CommunicationFactory.MainConnectionChanged, lHandler
         Try
             Dim lConnection As BExSAPConnection = CommunicationFactory.LogOnWithParameters(IntPtr.Zero, False, TestBackend.User, lSystem, "localhost", 0, "001", "FR",
-                                                                                           "p:CN=" & lSystem, "9", iKeepStatInfo:=True, iTicket:="T1")
+                                                                                           "p:CN=" & lSystem, "9", iKeepStatInfo:=True, iTicket:="T1", iRouter:="/H")
             Assert.NotNull(lConnection)
             Assert.Same(lConnection, CommunicationFactory.SAPConnection)
             Assert.True(CommunicationFactory.Connected)
@@ -46,6 +46,7 @@ Public Class LogonTests
             Dim lParameters As RfcConfigParameters = lConnection.GetNCoDestination().Parameters
             Assert.Equal({"BEx", "1", "0", "0"}, {lParameters("NAME"), lParameters("SNC_MODE"), lParameters("SNC_SSO"), lParameters("USE_SAPGUI")})
             Assert.False(lParameters.ContainsKey("PASSWD"))
+            Assert.False(lParameters.ContainsKey("SAPROUTER"))
 
             ' system information from the reply, the command sent with the statistics flag
             Assert.Equal({lSystem, "001", TestBackend.User, "FR", "75000"}, {lConnection.BWSystem, lConnection.BWClient, lConnection.BWUser, lConnection.BWLanguage, lConnection.ServerVersion})
