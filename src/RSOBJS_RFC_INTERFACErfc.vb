@@ -91,7 +91,7 @@ Friend Class RSOBJS_RFC_INTERFACErfc
     Public Sub RSOBJS_INIT(ByRef isParams As RSOBJS_S_INIT_PARAMS_RFC, ByRef esInitParams As RSOBJS_S_INIT_VALUES_RFC, ByRef etInitParamsTable As RSOBJS_T_DISP_VALUES_RFC, ByRef etSearchAttributes As RSOBJS_T_SEARCH_ATTR, ByRef etMessages As BICS_PROV_T_MESSAGE, ByRef eSubRc As Integer, Optional ByRef iB4HanaClient As Boolean = False) Implements IRSOBJS_RFC_INTERFACE.RSOBJS_INIT
         ' The remote function takes the flag as a character, "X" for true and a blank for false.
         ' The ByRef argument is only read and is never written back.
-        Dim iB4HanaClientDummy As String = CType(IIf(iB4HanaClient, "X", " "), String)
+        Dim cB4HanaClient As String = CType(IIf(iB4HanaClient, "X", " "), String)
         If isParams Is Nothing Then isParams = New RSOBJS_S_INIT_PARAMS_RFC
         If esInitParams Is Nothing Then esInitParams = New RSOBJS_S_INIT_VALUES_RFC
         If etInitParamsTable Is Nothing Then etInitParamsTable = New RSOBJS_T_DISP_VALUES_RFC
@@ -100,7 +100,7 @@ Friend Class RSOBJS_RFC_INTERFACErfc
         Try
             ' Input parameters and the flag come first, followed by the outputs in the generated
             ' client's order.
-            pFUGR.RSOBJS_INIT(isParams, iB4HanaClientDummy, esInitParams, eSubRc, etInitParamsTable, etSearchAttributes, etMessages)
+            pFUGR.RSOBJS_INIT(isParams, cB4HanaClient, esInitParams, eSubRc, etInitParamsTable, etSearchAttributes, etMessages)
         Catch ex As Exception
             BExRfcErrorHandling.ThrowBExRfcException(ex)
         End Try

@@ -73,19 +73,19 @@ Friend Class RSR_XLS_RFCrfc
     Public Sub RSR_NET_INTERFACE(ByVal iInput As String, ByRef eOutput As String, ByRef eRaw As Byte(), ByRef etMessage As RSR_XLS_RFC.BICS_PROV_T_MESSAGE, Optional ByVal i_t_statistic_info As RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable = Nothing) Implements IRSR_XLS_RFC.RSR_NET_INTERFACE
         Dim bIndex As Integer
         Dim nIndex As Integer
-        Dim eMaxX As Integer
-        Dim eMaxY As Integer
+        Dim cInputLength As Integer
+        Dim eOutputLength As Integer
         Dim eLength As Integer
         Dim ctBinary As New RSR_XLS_RFC.RSRWBSTORETable
         Dim ctBinaryList As New System.Collections.ArrayList
-        Dim binarys As RSR_XLS_RFC.RSRWBSTORE
+        Dim tBinary As RSR_XLS_RFC.RSRWBSTORE
         Dim tBinaryZero As RSR_XLS_RFC.RSRWBSTORE
         Dim tRaw As RSR_XLS_RFC.RSR_XLS_RAW
-        Dim etRaw As New RSR_XLS_RFC.RSR_XLS_RAWTable
         Dim itRaw As New RSR_XLS_RFC.RSR_XLS_RAWTable
+        Dim etRaw As New RSR_XLS_RFC.RSR_XLS_RAWTable
         Dim hInput As String = ""
-        Dim c As Integer
-        Dim MaxX As Integer
+        Dim eSubRc As Integer
+        Dim cOffset As Integer
 
         ' The message table is handed to the call and must not be Nothing.
         If etMessage Is Nothing Then
@@ -124,7 +124,7 @@ Friend Class RSR_XLS_RFCrfc
         If CommunicationFactory.SAPConnection.CustomPropertyGet(cAnaUseInputTable) = cBoolTrue Then
             eBytes = New System.Text.UTF8Encoding().GetBytes(iInput)
             ' Splits the UTF-8 bytes into 2048-byte rows, with the last row zero-padded. For
-            ' example, 5000 bytes give three rows, the last holding 904 bytes. eMaxX carries the
+            ' example, 5000 bytes give three rows, the last holding 904 bytes. cInputLength carries the
             ' real length so the padding can be told apart.
             While eBytes.Length > (eLength * 2048)
                 tRaw = New RSR_XLS_RFC.RSR_XLS_RAW
@@ -135,9 +135,9 @@ Friend Class RSR_XLS_RFCrfc
                     System.Buffer.BlockCopy(eBytes, eLength * 2048, tRaw.Raw, 0, eBytes.Length - (eLength * 2048))
                 End If
                 eLength = eLength + 1
-                etRaw.Add(tRaw)
+                itRaw.Add(tRaw)
             End While
-            eMaxX = eBytes.Length
+            cInputLength = eBytes.Length
         Else
             hInput = iInput
         End If
@@ -157,7 +157,7 @@ Friend Class RSR_XLS_RFCrfc
         SyncLock CommunicationFactory.SAPConnection.LockObject
             If CommunicationFactory.SAPConnection.CustomPropertyGet(cAnaUseInputTable) = cBoolTrue Then
                 Try
-                    pFUGR().Rsr_Net_Interface(hInput, eMaxX, "", eOutput, eMaxY, c, etMessage, ctBinary, itRaw, etRaw, i_t_statistic_info)
+                    pFUGR().Rsr_Net_Interface(hInput, cInputLength, "", eOutput, eOutputLength, eSubRc, etMessage, ctBinary, etRaw, itRaw, i_t_statistic_info)
                 Catch ex As Exception
                     BExRfcErrorHandling.ThrowBExRfcException(ex)
                 End Try
@@ -167,7 +167,7 @@ Friend Class RSR_XLS_RFCrfc
                 Dim tFUGR As New RSR_XLS_RFC.BExGeneratedRSR_XLS_RFC_2()
                 tFUGR.NCoDestination = mFUGR.NCoDestination
                 Try
-                    tFUGR.Rsr_Net_Interface(hInput, "", eOutput, c, etMessage, ctBinary, i_t_statistic_info)
+                    tFUGR.Rsr_Net_Interface(hInput, "", eOutput, eSubRc, etMessage, ctBinary, i_t_statistic_info)
                 Catch ex2 As Exception
                     BExRfcErrorHandling.ThrowBExRfcException(ex2)
                 End Try
@@ -185,7 +185,7 @@ Friend Class RSR_XLS_RFCrfc
 
         ' Checked only after RaiseRFCEnded, so a started event raised for a call that returns
         ' normally always gets its ended event before the exception.
-        If Not c = 0 Then
+        If Not eSubRc = 0 Then
             BExRfcErrorHandling.ThrowRfcAbapException("X_MESSAGE")
         End If
 
@@ -194,24 +194,24 @@ Friend Class RSR_XLS_RFCrfc
         ' bytes.
         If eRaw Is Nothing OrElse eRaw.Length < 1 Then
             eRaw = New Byte(2886 * ctBinary.Count - 1) {}
-            For Each binarys In ctBinary
-                System.Buffer.BlockCopy(binarys.Clustd, 0, eRaw, MaxX, 2886)
-                MaxX = MaxX + binarys.Clustd.Length
+            For Each tBinary In ctBinary
+                System.Buffer.BlockCopy(tBinary.Clustd, 0, eRaw, cOffset, 2886)
+                cOffset = cOffset + tBinary.Clustd.Length
             Next
         End If
 
-        ' eMaxY is the byte length of the returned text in itRaw. Every row but the last
+        ' eOutputLength is the byte length of the returned text in etRaw. Every row but the last
         ' contributes 2048 bytes, and the last contributes the remainder. For example, 5000 bytes
-        ' take three rows, with 904 bytes from the last. itRaw must hold exactly ceil(eMaxY /
+        ' take three rows, with 904 bytes from the last. etRaw must hold exactly ceil(eOutputLength /
         ' 2048) rows.
-        If eMaxY > 0 Then
-            Dim eBuffer(eMaxY - 1) As Byte
+        If eOutputLength > 0 Then
+            Dim eBuffer(eOutputLength - 1) As Byte
             Dim i As Integer = 1
-            For Each tRaw In itRaw
-                If i < itRaw.Count Then
+            For Each tRaw In etRaw
+                If i < etRaw.Count Then
                     System.Buffer.BlockCopy(tRaw.Raw, 0, eBuffer, (i - 1) * 2048, 2048)
                 Else
-                    System.Buffer.BlockCopy(tRaw.Raw, 0, eBuffer, (i - 1) * 2048, eMaxY - (i - 1) * 2048)
+                    System.Buffer.BlockCopy(tRaw.Raw, 0, eBuffer, (i - 1) * 2048, eOutputLength - (i - 1) * 2048)
                 End If
                 i += 1
             Next
@@ -264,8 +264,8 @@ Friend Class RSR_XLS_RFCrfc
     End Sub
 
     Public Sub RSR_NET_RESULTSET_GET(ByVal iApplicationName As String, ByVal iDataProviderName As String, ByRef eMaxX As Integer, ByRef eMaxY As Integer, ByRef eEditable As Integer, ByRef etGrid As RSR_XLS_RFC.RRX_XLS_GRIDTable, ByRef etRanges As RSR_XLS_RFC.RRX_RANGESTable, ByRef etSymbols As RSR_XLS_RFC.RSR_XLS_SYMBOLSTable, ByRef etText As RSR_XLS_RFC.RRX_TEXTTable, ByRef etTextSymbols As RSR_XLS_RFC.RRX_TXT_SYMBOLSTable, ByRef etMessage As RSR_XLS_RFC.BICS_PROV_T_MESSAGE, Optional ByVal i_t_statistic_info As RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable = Nothing) Implements IRSR_XLS_RFC.RSR_NET_RESULTSET_GET
-        Dim c As Integer
-        Dim infor As New RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable
+        Dim eSubRc As Integer
+        Dim ctStatisticInfo As New RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable
         ' Create a new table.
         etGrid = New RSR_XLS_RFC.RRX_XLS_GRIDTable
         etRanges = New RSR_XLS_RFC.RRX_RANGESTable
@@ -283,23 +283,23 @@ Friend Class RSR_XLS_RFCrfc
             Try
                 ' The generated call takes eEditable before eMaxX and eMaxY, which is not the
                 ' order of this method's parameters. Keep the positions when editing.
-                pFUGR().Rsr_Net_Resultset_Get(iApplicationName, iDataProviderName, eEditable, eMaxX, eMaxY, c, etGrid, etMessage, etRanges, etSymbols, etText, etTextSymbols, infor)
+                pFUGR().Rsr_Net_Resultset_Get(iApplicationName, iDataProviderName, eEditable, eMaxX, eMaxY, eSubRc, etGrid, etMessage, etRanges, etSymbols, etText, etTextSymbols, ctStatisticInfo)
             Catch ex As Exception
                 BExRfcErrorHandling.ThrowBExRfcException(ex)
             End Try
         End SyncLock
-        infor = Nothing
+        ctStatisticInfo = Nothing
         CommunicationFactory.RaiseRFCEnded("Rsr_Net_Resultset_Get", Nothing)
 
-        If Not c = 0 Then
+        If Not eSubRc = 0 Then
             BExRfcErrorHandling.ThrowRfcAbapException("X_MESSAGE")
         End If
     End Sub
 
     Public Sub RSR_NET_RESULTSET_GET_S(ByVal iApplicationName As String, ByVal iDataProviderName As String, ByVal iWithBuffer As Boolean, ByRef eMaxX As Integer, ByRef eMaxY As Integer, ByRef eEditable As Integer, ByRef etGridCha As RSR_XLS_RFC.RSR_NET_GRID_CHA_STable, ByRef etGridChavl As RSR_XLS_RFC.RSR_NET_GRID_CHAVL_STable, ByRef etGridData As RSR_XLS_RFC.RSR_NET_GRID_DATA_STable, ByRef etGridError As RSR_XLS_RFC.RSR_NET_GRID_ERROR_STable, ByRef etGridFormat As RSR_XLS_RFC.RSR_NET_GRID_FORMAT_STable, ByRef etRanges As RSR_XLS_RFC.RRX_RANGESTable, ByRef etSymbols As RSR_XLS_RFC.RSR_XLS_SYMBOLSTable, ByRef etText As RSR_XLS_RFC.RRX_TEXTTable, ByRef etTextSymbols As RSR_XLS_RFC.RRX_TXT_SYMBOLSTable, ByRef etDelta As RSR_XLS_RFC.RRS_NET_S_DELTATable, ByRef etMessage As RSR_XLS_RFC.BICS_PROV_T_MESSAGE, ByVal i_t_statistic_info As RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable) Implements IRSR_XLS_RFC.RSR_NET_RESULTSET_GET_S
 
-        Dim c As Integer
-        Dim infor As New RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable
+        Dim eSubRc As Integer
+        Dim ctStatisticInfo As New RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable
         ' ABAP flag convention: "X" means true and a blank means false.
         Dim buf As String = If(iWithBuffer, cBoolTrue, " ")
 
@@ -324,23 +324,23 @@ Friend Class RSR_XLS_RFCrfc
         CommunicationFactory.RaiseRFCStarted("Rsr_Net_Resultset_Get", Nothing)
         SyncLock CommunicationFactory.SAPConnection.LockObject
             Try
-                pFUGR().Rsr_Net_Resultset_Get_S(iApplicationName, iDataProviderName, buf, eEditable, eMaxX, eMaxY, c, etDelta, etGridCha, etGridChavl, etGridData, etGridError, etGridFormat, etMessage, etRanges, etSymbols, etText, etTextSymbols, infor)
+                pFUGR().Rsr_Net_Resultset_Get_S(iApplicationName, iDataProviderName, buf, eEditable, eMaxX, eMaxY, eSubRc, etDelta, etGridCha, etGridChavl, etGridData, etGridError, etGridFormat, etMessage, etRanges, etSymbols, etText, etTextSymbols, ctStatisticInfo)
             Catch ex As Exception
                 BExRfcErrorHandling.ThrowBExRfcException(ex)
             End Try
         End SyncLock
-        infor = Nothing
+        ctStatisticInfo = Nothing
         CommunicationFactory.RaiseRFCEnded("Rsr_Net_Resultset_Get", Nothing)
 
-        If Not c = 0 Then
+        If Not eSubRc = 0 Then
             BExRfcErrorHandling.ThrowRfcAbapException("X_MESSAGE")
         End If
 
     End Sub
 
     Public Sub RSR_NET_RESULTSET_GET_MASS(ByVal iApplicationName As String, ByRef ctDataProviders As RSR_XLS_RFC.RSR_NET_S_DPTable, ByRef etGridData As RSR_XLS_RFC.RSR_NET_GRID_DATA_MASSTable, ByRef etGridCha As RSR_XLS_RFC.RSR_NET_GRID_CHA_MASSTable, ByRef etGridChavl As RSR_XLS_RFC.RSR_NET_GRID_CHAVL_MASSTable, ByRef etGridFormat As RSR_XLS_RFC.RSR_NET_GRID_FORMAT_MASSTable, ByRef etGridError As RSR_XLS_RFC.RSR_NET_GRID_ERROR_MASSTable, ByRef etRanges As RSR_XLS_RFC.RRX_RANGES_MASSTable, ByRef etSymbols As RSR_XLS_RFC.RSR_XLS_SYMBOLS_MASSTable, ByRef etText As RSR_XLS_RFC.RRX_TEXT_MASSTable, ByRef etTextSymbols As RSR_XLS_RFC.RRX_TXT_SYMBOLS_MASSTable, ByRef etDelta As RSR_XLS_RFC.RRS_NET_S_DELTATable, ByRef etMessage As RSR_XLS_RFC.BICS_PROV_T_MESSAGE, ByVal itStatisticInfo As RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable) Implements IRSR_XLS_RFC.RSR_NET_RESULTSET_GET_MASS
-        Dim c As Integer
-        Dim infor As New RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable
+        Dim eSubRc As Integer
+        Dim ctStatisticInfo As New RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable
 
         If ctDataProviders Is Nothing Then
             ctDataProviders = New RSR_XLS_RFC.RSR_NET_S_DPTable
@@ -367,15 +367,15 @@ Friend Class RSR_XLS_RFCrfc
         CommunicationFactory.RaiseRFCStarted("Rsr_Net_Resultset_Get_Mass", Nothing)
         SyncLock CommunicationFactory.SAPConnection.LockObject
             Try
-                pFUGR().Rsr_Net_Resultset_Get_Mass(iApplicationName, c, ctDataProviders, etDelta, etGridCha, etGridChavl, etGridData, etGridError, etGridFormat, etMessage, etRanges, etSymbols, etText, etTextSymbols, infor)
+                pFUGR().Rsr_Net_Resultset_Get_Mass(iApplicationName, eSubRc, ctDataProviders, etDelta, etGridCha, etGridChavl, etGridData, etGridError, etGridFormat, etMessage, etRanges, etSymbols, etText, etTextSymbols, ctStatisticInfo)
             Catch ex As Exception
                 BExRfcErrorHandling.ThrowBExRfcException(ex)
             End Try
         End SyncLock
-        infor = Nothing
+        ctStatisticInfo = Nothing
         CommunicationFactory.RaiseRFCEnded("Rsr_Net_Resultset_Get_Mass", Nothing)
 
-        If Not c = 0 Then
+        If Not eSubRc = 0 Then
             BExRfcErrorHandling.ThrowRfcAbapException("X_MESSAGE")
         End If
 
@@ -387,9 +387,9 @@ Friend Class RSR_XLS_RFCrfc
     ''' not connected, nothing is sent and the statistics table is left as it is.
     ''' </summary>
     Public Sub StatisticStepClose(Optional ByVal itStatistikInformation As RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable = Nothing, Optional ByRef etMessage As RSR_XLS_RFC.BICS_PROV_T_MESSAGE = Nothing) Implements IRSR_XLS_RFC.StatisticStepClose
-        Dim iResultsGenerated As Integer
-        Dim eMaxXGenerated As Integer
-        Dim eMaxYGenerated As Integer
+        Dim eOutputLength As Integer
+        Dim cInputLength As Integer
+        Dim eSubRc As Integer
 
         If itStatistikInformation Is Nothing Then
             itStatistikInformation = New RSR_XLS_RFC.RSSTA_S_EVENTINPUTTable
@@ -405,17 +405,14 @@ Friend Class RSR_XLS_RFCrfc
 
             SyncLock CommunicationFactory.SAPConnection.LockObject
                 Try
-                    ' By position, eMaxYGenerated receives the same return code as c in
-                    ' RSR_NET_INTERFACE, and iResultsGenerated receives the output byte count.
-                    ' That is why the check below tests eMaxYGenerated.
-                    pFUGR().Rsr_Net_Interface("", eMaxXGenerated, "X", "", iResultsGenerated, eMaxYGenerated, etMessage, Nothing, Nothing, Nothing, itStatistikInformation)
+                    pFUGR().Rsr_Net_Interface("", cInputLength, "X", "", eOutputLength, eSubRc, etMessage, Nothing, Nothing, Nothing, itStatistikInformation)
                 Catch ex As Exception
                     BExRfcErrorHandling.ThrowBExRfcException(ex)
                 End Try
             End SyncLock
             CommunicationFactory.RaiseRFCEnded("Rsr_Net_Interface", Nothing)
 
-            If Not eMaxYGenerated = 0 Then
+            If Not eSubRc = 0 Then
                 BExRfcErrorHandling.ThrowRfcAbapException("X_MESSAGE")
             End If
             If Not (itStatistikInformation Is Nothing) Then
