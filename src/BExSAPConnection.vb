@@ -415,8 +415,7 @@ Public Class BExSAPConnection
             If CheckServerVersion("17", "17") AndAlso mSystemInfo.MASK_DATE IsNot Nothing Then
                 ' Lowercases the ABAP mask and then uppercases m, because in .NET patterns
                 ' lowercase m means minutes. "DD.MM.YYYY" becomes "dd.MM.yyyy".
-                Dim iTemp As String = mSystemInfo.MASK_DATE.ToLower().Replace("m"c, "M"c)
-                Return iTemp
+                Return mSystemInfo.MASK_DATE.ToLower().Replace("m"c, "M"c)
             Else
                 Return System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat.ShortDatePattern
             End If
@@ -855,7 +854,7 @@ Public Class BExSAPConnection
                 iInput.Add("KEEP_STATISTIC", "")
             End If
             ' useDefault is -1, so no debug level is sent unless a level is given explicitly.
-            If iDebugLevel > -1 Then
+            If iDebugLevel > BExDebugLevel.useDefault Then
                 iInput.Add(C_DEBUG_LEVEL, CInt(iDebugLevel).ToString)
             End If
 
@@ -1094,7 +1093,7 @@ Public Class BExSAPConnection
         Dim iReturn As String
         Dim xmlDoc As New Xml.XmlDocument
         Dim xmlNods As System.Xml.XmlNodeList
-        Dim rOutTable1 As String
+        Dim rOutputXml As String
 
         Dim lXmlTextReader As System.Xml.XmlTextReader
 
@@ -1117,8 +1116,8 @@ Public Class BExSAPConnection
             ' Without an OUTPUT element the stored settings stay unchanged.
             If xmlNods.Count > 0 Then
                 Dim rDebugLevel As GetDebugLevelReturnType
-                rOutTable1 = xmlNods.Item(0).OuterXml
-                lXmlTextReader = New Xml.XmlTextReader(rOutTable1, Xml.XmlNodeType.Element, Nothing)
+                rOutputXml = xmlNods.Item(0).OuterXml
+                lXmlTextReader = New Xml.XmlTextReader(rOutputXml, Xml.XmlNodeType.Element, Nothing)
 
                 Dim lXmlSerializer As New Xml.Serialization.XmlSerializer(rDebugLevel.GetType)
                 rDebugLevel = CType(lXmlSerializer.Deserialize(lXmlTextReader), GetDebugLevelReturnType)

@@ -153,15 +153,15 @@ Public Class BExTableServices
 
         ' Body
         Dim cTableBody As String = ""
-        Dim ccRSZ_X_ELTPRIO As Object
-        For Each ccRSZ_X_ELTPRIO In itTable
+        Dim cStructure As Object
+        For Each cStructure In itTable
 
             ' jede zweite Zeile einfärben
             cTableBody = cTableBody & "<TR" & IIf(((iRow - 1) Mod 2) = 0, " class=lightrow", " class=darkrow").ToString() & ">"
 
             Dim cPropertyInfo As System.Reflection.PropertyInfo
 
-            For Each cPropertyInfo In ccRSZ_X_ELTPRIO.GetType().GetProperties()
+            For Each cPropertyInfo In cStructure.GetType().GetProperties()
                 ' Header names come from the first row only, so all items are expected to share
                 ' one type.
                 If (iRow = 0) Then
@@ -170,7 +170,7 @@ Public Class BExTableServices
 
                 Dim cValue As Object
 
-                cValue = cPropertyInfo.GetValue(ccRSZ_X_ELTPRIO, Nothing)
+                cValue = cPropertyInfo.GetValue(cStructure, Nothing)
                 If Not cValue Is Nothing Then
                     cRowValue = cValue.ToString
                     ' Line breaks become <br> so that a multi-line value stays in one cell.
@@ -451,13 +451,13 @@ Label_End:
             System.Diagnostics.Debugger.Break()
         End If
 
-        Dim O As Object
+        Dim cValue As Object
         For Each cStructure In itTable
-            O = cProperties(iColumnIndex).GetValue(cStructure, Nothing)
-            If Not O Is Nothing Then
+            cValue = cProperties(iColumnIndex).GetValue(cStructure, Nothing)
+            If Not cValue Is Nothing Then
                 ' Hashtable.Add throws ArgumentException on a repeated value, so the column must
                 ' be unique. Items whose value is Nothing are left out of the index.
-                cItems.Add(O, cStructure)
+                cItems.Add(cValue, cStructure)
             End If
         Next
 
@@ -686,8 +686,8 @@ Label_End:
             ElseIf TypeOf cTable Is RSZ_X_VARTable Then
                 cTable.SortBy("VARUNIID", "A")
             ElseIf TypeOf cTable Is RSZ_X_ELTXREFTable Then
-                Dim cTableRSZ_X_CELTable As RSZ_X_ELTXREFTable
-                cTableRSZ_X_CELTable = CType(cTable, RSZ_X_ELTXREFTable)
+                Dim cTableRSZ_X_ELTXREFTable As RSZ_X_ELTXREFTable
+                cTableRSZ_X_ELTXREFTable = CType(cTable, RSZ_X_ELTXREFTable)
 
                 ' The entry stored under the WhereUsed name is left out of the file: a Nothing
                 ' table is skipped below.
@@ -939,9 +939,7 @@ Label_End:
     Private Shared Function CheckCaller( _
         ByVal iClass As Type, Optional ByVal iCheckSubclasses As Boolean = False, Optional ByVal iMethodName As String = "" _
     ) As Boolean
-        Dim bMustBreak As Boolean = True
-
-        Return bMustBreak
+        Return True
     End Function
 
 #End Region

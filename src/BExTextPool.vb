@@ -624,10 +624,10 @@ Public Class BExTextPool
             If smWriteTextsTrace = True Then
                 If vCacheHit = True Then
                     BExFileServices.AppendStringToFileFN(smLocalFileNameForTextsTrace, CInt(iTextClass) & ";" & _
-                        iTextObject & ";" & iObjectKey & ";" & iDefault & ";" & CInt(iDefault.Length) & ";" & CInt(vReturnValue.Length) & ";" & vFoundText & ";" & vbCrLf)
+                        iTextObject & ";" & iObjectKey & ";" & iDefault & ";" & iDefault.Length & ";" & vReturnValue.Length & ";" & vFoundText & ";" & vbCrLf)
                 Else
                     BExFileServices.AppendStringToFileFN(smLocalFileNameForTextsTrace, CInt(iTextClass) & ";" & _
-                        iTextObject & ";" & iObjectKey & ";" & iDefault & ";" & CInt(iDefault.Length) & ";" & CInt(vReturnValue.Length) & ";N/A;" & vbCrLf)
+                        iTextObject & ";" & iObjectKey & ";" & iDefault & ";" & iDefault.Length & ";" & vReturnValue.Length & ";N/A;" & vbCrLf)
                 End If
             End If
             vFoundText = vReturnValue

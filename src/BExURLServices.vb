@@ -280,8 +280,7 @@ Public Class BExURLServices
             CommunicationFactory.RSWAD.RSWAD_URL_GET(lACTION, lInfoclass, lTECHNAME, lSUFFIX, lSERVICE, lOBJTYPE, lURL, e_subrc, e_max_message_type, e_t_messages)
             Return lURL
         Catch myRfcException As com.sap.bi.et.Communication.BExRfcException
-            Dim lMessage As String = "BExURLServices.ConstructBroadCastStartURLInBackend: " & myRfcException.Message
-            System.Diagnostics.Trace.WriteLine(lMessage)
+            System.Diagnostics.Trace.WriteLine("BExURLServices.ConstructBroadCastStartURLInBackend: " & myRfcException.Message)
             lURL = Nothing
             e_exception = myRfcException
             Return lURL
@@ -317,8 +316,7 @@ Public Class BExURLServices
             CommunicationFactory.RSWAD.RSWAD_URL_GET(lACTION, lInfoclass, lTECHNAME, lSUFFIX, lSERVICE, lOBJTYPE, lURL, e_subrc, e_max_message_type, e_t_messages)
             Return lURL
         Catch myRfcException As com.sap.bi.et.Communication.BExRfcException
-            Dim lMessage As String = "BExURLServices.ConstructBroadCastStartURLInBackend: " & myRfcException.Message
-            System.Diagnostics.Trace.WriteLine(lMessage)
+            System.Diagnostics.Trace.WriteLine("BExURLServices.ConstructBroadCastStartURLInBackend: " & myRfcException.Message)
             lURL = Nothing
             e_exception = myRfcException
             Return lURL
@@ -356,8 +354,7 @@ Public Class BExURLServices
             CommunicationFactory.RSWAD.RSWAD_URL_GET(lACTION, lInfoclass, lTECHNAME, lSUFFIX, lSERVICE, lOBJTYPE, lURL, e_subrc, e_max_message_type, e_t_messages)
             Return lURL
         Catch myRfcException As com.sap.bi.et.Communication.BExRfcException
-            Dim lMessage As String = "BExURLServices.ConstructBroadCastStartURLInBackend: " & myRfcException.Message
-            System.Diagnostics.Trace.WriteLine(lMessage)
+            System.Diagnostics.Trace.WriteLine("BExURLServices.ConstructBroadCastStartURLInBackend: " & myRfcException.Message)
             lURL = Nothing
             e_exception = myRfcException
             Return lURL
@@ -389,8 +386,7 @@ Public Class BExURLServices
             CommunicationFactory.RSWAD.RSWAD_URL_GET(lACTION, lInfoclass, lTECHNAME, lSUFFIX, lService, lOBJTYPE, lURL, e_subrc, e_max_message_type, e_t_messages)
             Return lURL
         Catch myRfcException As com.sap.bi.et.Communication.BExRfcException
-            Dim lMessage As String = "BExURLServices.ConstructStartUrlInBackend: " & myRfcException.Message
-            System.Diagnostics.Trace.WriteLine(lMessage)
+            System.Diagnostics.Trace.WriteLine("BExURLServices.ConstructStartUrlInBackend: " & myRfcException.Message)
             lURL = Nothing
             e_exception = myRfcException
             Return lURL

@@ -329,8 +329,7 @@ Public Class CommunicationFactory
                                 Optional ByVal iRouter As String = "", Optional ByVal iTicket2 As String = "") _
                                 As BExSAPConnection
 
-    Dim lConnection As BExSAPConnection = LogOnWithParametersInternal(iWHND, True, iWithGUI, iUser, "", iSystemID, iAppServer, iSysNo, iClient, iLanguage, iSNCName, iSNCQuality, iKeepStatInfo, iTicket, iDebugLevel, iRouter, iTicket2)
-    Return lConnection
+    Return LogOnWithParametersInternal(iWHND, True, iWithGUI, iUser, "", iSystemID, iAppServer, iSysNo, iClient, iLanguage, iSNCName, iSNCQuality, iKeepStatInfo, iTicket, iDebugLevel, iRouter, iTicket2)
 
   End Function
 
@@ -2157,9 +2156,9 @@ Public Class CommunicationFactory
   Public Shared Sub DoInit()
     ' The thread is not marked as background, so the process does not end before the SUNI and
     ' RSR_XLS_RFC initialisation finishes.
-    Dim lMainthread As New Thread(AddressOf DoInitThreaded)
-    lMainthread.Name = "InitConnection"
-    lMainthread.Start()
+    Dim lInitThread As New Thread(AddressOf DoInitThreaded)
+    lInitThread.Name = "InitConnection"
+    lInitThread.Start()
   End Sub
 
   ''' <summary>Initializes the SUNI and RSR_XLS_RFC function modules.</summary>
@@ -2202,7 +2201,7 @@ Public Class CommunicationFactory
     Try
       ' The registry value is read as text. Only "1" to "4" enable tracing; anything else, such as
       ' "5" or empty, means NoTrace.
-      lValue = CType(lRegKey.GetValue("NCo3TraceLevel", "").ToString().Trim(), String)
+      lValue = lRegKey.GetValue("NCo3TraceLevel", "").ToString().Trim()
       Select Case lValue
 
         Case "1"
@@ -2240,7 +2239,7 @@ Public Class CommunicationFactory
     Try
       ' Only the listed codes are accepted. For example, "3" maps to Level2, and an unlisted value
       ' such as "16" means None.
-      lValue = CType(lRegKey.GetValue("NCo3DefaultTraceLevel", "").ToString.Trim, String)
+      lValue = lRegKey.GetValue("NCo3DefaultTraceLevel", "").ToString.Trim
       Select Case lValue
         Case "1"
           psNCo3DefaultTraceLevel = BExSAPConnection.BExNCo3DefaultTraceLevel.Level1
