@@ -64,10 +64,10 @@ Public Class RRXWSrfc
     ''' </summary>
     Public Shared Sub Prepare()
 
-        Dim I_T_VAR As RRX_VARTable
-        I_T_VAR = New RRX_VARTable
+        Dim lVarTable As RRX_VARTable
+        lVarTable = New RRX_VARTable
 
-        I_T_VAR.Clear()
+        lVarTable.Clear()
 
     End Sub
 

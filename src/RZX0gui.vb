@@ -31,12 +31,12 @@ Public Class RZX0gui
     ''' </summary>
     Public Sub InitPrepare() Implements IRZX0.InitPrepare
 
-        Dim iParams As RSZ_X_CTG_IPARAMSTable
+        Dim lParams As RSZ_X_CTG_IPARAMSTable
 
-        iParams = New RSZ_X_CTG_IPARAMSTable
+        lParams = New RSZ_X_CTG_IPARAMSTable
         ' Clear runs on a newly constructed table, so it leaves the table's observable contents
         ' unchanged.
-        iParams.Clear()
+        lParams.Clear()
 
     End Sub
 

@@ -107,15 +107,15 @@ Public Class RZX0rfc
   End Sub
 
   Public Sub rszxComponentEnqueue(ByVal iCompId As String, ByVal iCompUid As String, ByVal iGenUniId As String, ByVal iMode As String, ByRef eCanceled As Boolean, ByRef etEltTask As RZX0.RSZ_X_ELTTASKTable, ByRef eSubrc As Integer) Implements IRZX0.rszxComponentEnqueue
-    Dim pTmp As String
+    Dim pCanceled As String
     If etEltTask Is Nothing Then etEltTask = New RZX0.RSZ_X_ELTTASKTable
     Try
-      Me.pFUGR.RSZ_X_COMPONENT_ENQUEUE(iCompId, iCompUid, "", iGenUniId, iMode, " ", "A", pTmp, eSubrc, etEltTask)
+      Me.pFUGR.RSZ_X_COMPONENT_ENQUEUE(iCompId, iCompUid, "", iGenUniId, iMode, " ", "A", pCanceled, eSubrc, etEltTask)
     Catch ex As Exception
       BExRfcErrorHandling.ThrowBExRfcException(ex)
     End Try
     ' eCanceled is True only for a returned "X" after trimming; blank or empty gives False.
-    eCanceled = pTmp.Trim = "X"
+    eCanceled = pCanceled.Trim = "X"
   End Sub
   Public Sub rszxBDNLaunch(ByRef itParams As RZX0.RSZX_IPAR_BDN_LAUNCHTable, ByRef etParams As RZX0.RSZX_EPAR_BDN_LAUNCHTable, ByRef eSubRc As Integer) Implements IRZX0.rszxBDNLaunch
     ' itParams is ByRef here, so a Nothing passed in comes back to the caller as an empty table.
@@ -205,7 +205,7 @@ Public Class RZX0rfc
   End Sub
   Public Sub rszxQueryCheck(ByVal iCompUID As String, ByVal iExecutable As Boolean, ByVal iTables As System.Collections.Hashtable, ByRef eSubRc As Integer) Implements IRZX0.rszxQueryCheck
     ' iExecutable True sends "X" and False sends " ".
-    Dim pTmp As String = IIf(iExecutable, "X", " ")
+    Dim pExecutable As String = IIf(iExecutable, "X", " ")
     ' A missing key yields Nothing from the Hashtable indexer. Unlike most methods here, no empty
     ' table is created, so Nothing is passed on to the call. A value of another table type raises
     ' InvalidCastException at this assignment. iTables itself must not be Nothing.
@@ -226,7 +226,7 @@ Public Class RZX0rfc
       ' Arguments are positional and mostly strings, so they must follow the proxy's order, not
       ' this method's signature. For example, pEltPrio2 sits between pEltPrio and pEltProp here. A
       ' swap still compiles and only shows up as wrong data on the server.
-      Me.pFUGR.RSZ_X_QUERY_CHECK(iCompUID, pTmp, "A", eSubRc, pCalc, pCell, pCompDir, pCompIc, pEltAttr, pEltDir, pEltPrio, pEltPrio2, pEltProp, pEltXRef, pRange, pSelect, pVar)
+      Me.pFUGR.RSZ_X_QUERY_CHECK(iCompUID, pExecutable, "A", eSubRc, pCalc, pCell, pCompDir, pCompIc, pEltAttr, pEltDir, pEltPrio, pEltPrio2, pEltProp, pEltXRef, pRange, pSelect, pVar)
     Catch ex As Exception
       BExRfcErrorHandling.ThrowBExRfcException(ex)
     End Try
@@ -272,14 +272,14 @@ Public Class RZX0rfc
     Dim pSelect As RZX0.RSZ_X_SELECTTable = iTables(IRZX0.QueryTableName.RszSelect)
     Dim pVar As RZX0.RSZ_X_VARTable = iTables(IRZX0.QueryTableName.RszVar)
     Dim pUid As RZX0.RSZ_X_UID_SERVERTable = iTables(IRZX0.QueryTableName.RszUidServer)
-    Dim pEpParam2 As RZX0.RSZ_X_ELTPRIO_2Table = iTables(IRZX0.QueryTableName.RszEltPrio_2)
+    Dim pEltPrio2 As RZX0.RSZ_X_ELTPRIO_2Table = iTables(IRZX0.QueryTableName.RszEltPrio_2)
 
     ' The element text table is always sent empty; nothing stored under RszEltTxt in iTables is
     ' read here.
     pEltTxt = New RZX0.RSZELTTXTTable
 
     Try
-      Me.pFUGR.RSZ_X_COMPONENT_SET_NEW(iCompUid, iCopyMode, iLanguage, " ", iNode, "A", "700", iRole, pForceMessageRead, eGenUniId, eSubrc, pCalc, pCell, pCompDir, pCompIc, pEltAttr, pEltDir, pEltPrio, pEpParam2, pEltProp, pEltTxt, pEltXRef, pRange, pSelect, pUid, pVar)
+      Me.pFUGR.RSZ_X_COMPONENT_SET_NEW(iCompUid, iCopyMode, iLanguage, " ", iNode, "A", "700", iRole, pForceMessageRead, eGenUniId, eSubrc, pCalc, pCell, pCompDir, pCompIc, pEltAttr, pEltDir, pEltPrio, pEltPrio2, pEltProp, pEltTxt, pEltXRef, pRange, pSelect, pUid, pVar)
     Catch ex As Exception
       BExRfcErrorHandling.ThrowBExRfcException(ex)
     End Try
@@ -298,7 +298,7 @@ Public Class RZX0rfc
   ''' afterwards.
   ''' </summary>
   Public Sub rszxComponentGet(ByVal iCompId As String, ByVal iCompUid As String, ByVal iGenUniId As String, ByVal iWithTemplates As Boolean, ByVal iTemplateType As String, ByVal iByInfoCube As String, ByVal iVariableInfoObject As String, ByVal iVariableTypes As String, ByRef eCompUid As String, ByRef eBackupExists As Boolean, ByRef eTables As System.Collections.Hashtable, ByRef eSubrc As Integer, Optional ByVal iQDVersion As String = "") Implements IRZX0.rszxComponentGet
-    Dim pTmp As String
+    Dim pWithTemplates As String
 
     Dim pCalc As New RZX0.RSZ_X_CALCTable
     Dim pCell As New RZX0.RSZ_X_CELTable
@@ -344,10 +344,10 @@ Public Class RZX0rfc
     eTables.Add(IRZX0.QueryTableName.RszEltPrio_2, pEltPrio2)
 
     ' iWithTemplates True sends "X" and False sends " ".
-    pTmp = IIf(iWithTemplates, "X", " ")
+    pWithTemplates = IIf(iWithTemplates, "X", " ")
 
     Try
-      Me.pFUGR.RSZ_X_COMPONENT_GET(iByInfoCube, iCompId, iCompUid, "X", iGenUniId, Nothing, "A", iQDVersion, iTemplateType, " ", iVariableInfoObject, iVariableTypes, pTmp, pBckupExists, eCompUid, eSubrc, pCalc, pCell, pCompDir, pCompIc, pEltAttr, pEltDir, pEltPrio, pEltPrio2, pEltProp, pEltTxt, pEltTxtUI, pEltXRef, pRange, pSelect, pUid, pVar, pHierInfo)
+      Me.pFUGR.RSZ_X_COMPONENT_GET(iByInfoCube, iCompId, iCompUid, "X", iGenUniId, Nothing, "A", iQDVersion, iTemplateType, " ", iVariableInfoObject, iVariableTypes, pWithTemplates, pBckupExists, eCompUid, eSubrc, pCalc, pCell, pCompDir, pCompIc, pEltAttr, pEltDir, pEltPrio, pEltPrio2, pEltProp, pEltTxt, pEltTxtUI, pEltXRef, pRange, pSelect, pUid, pVar, pHierInfo)
     Catch ex As Exception
       BExRfcErrorHandling.ThrowBExRfcException(ex)
     End Try
@@ -457,9 +457,9 @@ Public Class RZX0rfc
 
   Public Sub rszxComponentDelete(ByVal iCompUid As String, ByVal iEnqMode As String, ByVal iDeleteVariables As Boolean, ByRef eSubrc As Integer) Implements IRZX0.rszxComponentDelete
     ' iDeleteVariables True sends "X" and False sends " "; no other value reaches the server.
-    Dim pTmp As String = IIf(iDeleteVariables, "X", " ")
+    Dim pDeleteVariables As String = IIf(iDeleteVariables, "X", " ")
     Try
-      Me.pFUGR.RSZ_X_COMPONENT_DELETE(iCompUid, pTmp, iEnqMode, " ", "A", eSubrc)
+      Me.pFUGR.RSZ_X_COMPONENT_DELETE(iCompUid, pDeleteVariables, iEnqMode, " ", "A", eSubrc)
     Catch ex As Exception
       BExRfcErrorHandling.ThrowBExRfcException(ex)
     End Try

@@ -57,8 +57,8 @@ Public Class RZX2standalone
 #Region "  BAPI-Wrapper  "
     Public Sub InitPrepare() Implements IRZX2.InitPrepare
         'Im Prepare alle Tabellen initialisieren und zur Sicherheit leeren
-        Dim j As New RSZW_BLOBDATATable
-        j.Clear()
+        Dim lTable As New RSZW_BLOBDATATable
+        lTable.Clear()
     End Sub
 
     ''' <summary>
