@@ -3,7 +3,7 @@ Imports System.Xml.Linq
 Imports com.sap.bi.et.Communication.RSR_XLS_RFC
 Imports Xunit
 
-''' <summary>Job RSR_XLS_RFC: command interface in string and table mode, result sets, buffer, statistics.</summary>
+''' <summary>RSR_XLS_RFC: command interface in string and table mode, result sets, buffer, statistics.</summary>
 Public Class CommandInterfaceTests
     Implements IDisposable
 

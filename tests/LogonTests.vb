@@ -25,7 +25,7 @@ Public Class LogonTests
         Assert.Equal("http://localhost:8000", lConnection.HttpPrefix)
     End Sub
 
-    ''' <summary>Job 1: SNC logon with explicit parameters runs every step of a logon.</summary>
+    ''' <summary>SNC logon with explicit parameters runs every step of a logon.</summary>
     <Fact>
     Public Sub LogOnWithParameters_BySnc_RunsEveryLogonStep()
         TestBackend.UseData("Logon")
@@ -76,7 +76,7 @@ Public Class LogonTests
         End Try
     End Sub
 
-    ''' <summary>Job 1: the other parameter logons, and how wrong or missing logon data ends.</summary>
+    ''' <summary>The other parameter logons, and how wrong or missing logon data ends.</summary>
     <Fact>
     Public Sub LogOnEntryPoints_EndAsTheCodeSays()
         TestBackend.UseData("Logon")
@@ -110,7 +110,7 @@ Public Class LogonTests
         Assert.Null(CommunicationFactory.SAPConnection)
     End Sub
 
-    ''' <summary>Job 3: log off ends the context, unregisters the session provider and tells the subscribers.</summary>
+    ''' <summary>Log off ends the context, unregisters the session provider and tells the subscribers.</summary>
     <Fact>
     Public Sub LogOff_EndsTheSessionAndRaisesMainConnectionChanged()
         TestBackend.UseData("Logon")
@@ -138,7 +138,7 @@ Public Class LogonTests
         Assert.Throws(Of RfcInvalidStateException)(Sub() RfcSessionManager.BeginContext(lDestination))
     End Sub
 
-    ''' <summary>Job 4: each communication method gives the interfaces the code names for it, bound to the connection.</summary>
+    ''' <summary>Each communication method gives the interfaces the code names for it, bound to the connection.</summary>
     <Fact>
     Public Sub CommunicationMethods_GiveTheirInterfaces()
         TestBackend.UseData("Logon")
@@ -155,22 +155,22 @@ Public Class LogonTests
                                      CommunicationFactory.RSBOLAP_BICS_CONSUMER.SAPConnection, CommunicationFactory.RSBOLAP_BICS.SAPConnection},
                        Sub(c) Assert.Same(lConnection, c))
 
-            Const cNo As String = "NotSupported"
+            Const cNotSupported As String = "NotSupported"
             CommunicationFactory.SetCommunicationMethod(CommunicationFactory.BExCommunicationMethod.File)
-            Assert.Equal("RZX0file" & String.Concat(Enumerable.Repeat(" " & cNo, 9)), Kinds(10))
+            Assert.Equal("RZX0file" & String.Concat(Enumerable.Repeat(" " & cNotSupported, 9)), Kinds(10))
             CommunicationFactory.CommunicationMethod = CommunicationFactory.BExCommunicationMethod.GUI
-            Assert.Equal("RZX0gui" & String.Concat(Enumerable.Repeat(" " & cNo, 9)), Kinds(10))
+            Assert.Equal("RZX0gui" & String.Concat(Enumerable.Repeat(" " & cNotSupported, 9)), Kinds(10))
             CommunicationFactory.SetCommunicationMethod(CommunicationFactory.BExCommunicationMethod.SOAP)
-            Assert.Equal(String.Join(" ", Enumerable.Repeat(cNo, 10)), Kinds(10))
+            Assert.Equal(String.Join(" ", Enumerable.Repeat(cNotSupported, 10)), Kinds(10))
             CommunicationFactory.SetCommunicationMethod(CommunicationFactory.BExCommunicationMethod.Standalone)
-            Assert.Equal("RZX0standalone RZX2standalone Nothing RRXWSstandalone" & String.Concat(Enumerable.Repeat(" " & cNo, 6)), Kinds(10))
+            Assert.Equal("RZX0standalone RZX2standalone Nothing RRXWSstandalone" & String.Concat(Enumerable.Repeat(" " & cNotSupported, 6)), Kinds(10))
             CommunicationFactory.RZX0.InitPrepare()
         Finally
             CommunicationFactory.SetCommunicationMethod(CommunicationFactory.BExCommunicationMethod.NCo3)
         End Try
     End Sub
 
-    ''' <summary>Job 4: Prepare, PrepareWAD and PrepareTW load their groups to the end; DoInit runs.</summary>
+    ''' <summary>Prepare, PrepareWAD and PrepareTW load their groups to the end; DoInit runs.</summary>
     <Fact>
     Public Sub PrepareAndDoInit_Run()
         TestBackend.UseData("Logon")
@@ -192,7 +192,7 @@ Public Class LogonTests
         End Try
     End Sub
 
-    ''' <summary>Job 7: a refused ticket is replaced by the stored one while a function runs, and the call goes through.</summary>
+    ''' <summary>A refused ticket is replaced by the stored one while a function runs, and the call goes through.</summary>
     <Fact>
     Public Sub Tickets_RefusedTicketIsReplacedByTheStoredOne()
         TestBackend.UseData("Logon")

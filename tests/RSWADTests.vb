@@ -108,10 +108,10 @@ Public Class RSWADTests
     <Fact>
     Public Sub TransformData_ReturnsTenSlotsInOrder()
         Dim lRSWAD As IRSWAD = Connect()
-        Dim d(9) As String, lType As String = "", lPattern As String = "", lSubrc As Integer = -1, lMsg As BICS_PROV_T_MESSAGE = Nothing
-        lRSWAD.RSWAD_TRANSFORM_DATA_GET("X", "NAME", "TYPE", d(0), d(1), d(2), d(3), d(4), d(5), d(6), d(7), d(8), d(9), lType, lPattern, lSubrc, lMsg)
+        Dim lData(9) As String, lType As String = "", lPattern As String = "", lSubrc As Integer = -1, lMsg As BICS_PROV_T_MESSAGE = Nothing
+        lRSWAD.RSWAD_TRANSFORM_DATA_GET("X", "NAME", "TYPE", lData(0), lData(1), lData(2), lData(3), lData(4), lData(5), lData(6), lData(7), lData(8), lData(9), lType, lPattern, lSubrc, lMsg)
         Assert.Equal({"X", "NAME", "TYPE"}, Sent("RSWAD_TRANSFORM_DATA_GET", "I_COMPLETED", "I_TRANSFORMNAME", "I_TRANSFORMTYPE"))
-        Assert.Equal({"d0", "d1", "d2", "d3", "d4", "d5", "d6", "d7", "d8", "d9"}, d)
+        Assert.Equal({"d0", "d1", "d2", "d3", "d4", "d5", "d6", "d7", "d8", "d9"}, lData)
         Assert.Equal({"W", "pat", "4", "1", "042"}, {lType, lPattern, CStr(lSubrc), CStr(lMsg.Count), lMsg(0).MSGNO})
     End Sub
 

@@ -84,13 +84,13 @@ Public Class RZX0Tests
         Dim lForce As Boolean, lGenUniId As String = Nothing, lSubrc As Integer = -1
         CommunicationFactory.RZX0.rszxComponentSetNew("UID_Q1", "C", "EN", "ROLE1", "NODE1", lTables, lForce, lGenUniId, lSubrc)
 
-        Const cF As String = "RSZ_X_COMPONENT_SET_NEW"
-        Assert.Equal({"UID_Q1", "C", "EN", "ROLE1", "NODE1", "700", "A"}, Values(cF, "I_COMPUID", "I_COPY_MODE", "I_LANGU", "I_ROLE", "I_NODE", "I_QD_VERSION", "I_OBJVERS"))
-        Assert.Equal("Q1", Rows(cF, "C_T_COMPDIR").Single().Element("COMPID").Value)
-        Assert.Equal("REP", Rows(cF, "C_T_ELTDIR").Single().Element("DEFTP").Value)
-        Assert.Equal({"PRIO1", "PRIO2", "PROP1"}, {"C_T_ELTPRIO", "C_T_ELTPRIO_2", "C_T_ELTPROP"}.Select(Function(t) Rows(cF, t).Single().Element("ELTUID").Value))
-        Assert.Equal("2", Rows(cF, "C_T_RANGE").Single().Element("ENUM").Value)
-        Assert.Empty(Rows(cF, "C_T_CALC"))
+        Const cFunction As String = "RSZ_X_COMPONENT_SET_NEW"
+        Assert.Equal({"UID_Q1", "C", "EN", "ROLE1", "NODE1", "700", "A"}, Values(cFunction, "I_COMPUID", "I_COPY_MODE", "I_LANGU", "I_ROLE", "I_NODE", "I_QD_VERSION", "I_OBJVERS"))
+        Assert.Equal("Q1", Rows(cFunction, "C_T_COMPDIR").Single().Element("COMPID").Value)
+        Assert.Equal("REP", Rows(cFunction, "C_T_ELTDIR").Single().Element("DEFTP").Value)
+        Assert.Equal({"PRIO1", "PRIO2", "PROP1"}, {"C_T_ELTPRIO", "C_T_ELTPRIO_2", "C_T_ELTPROP"}.Select(Function(t) Rows(cFunction, t).Single().Element("ELTUID").Value))
+        Assert.Equal("2", Rows(cFunction, "C_T_RANGE").Single().Element("ENUM").Value)
+        Assert.Empty(Rows(cFunction, "C_T_CALC"))
         Assert.Equal(0, lSubrc)
         Assert.Equal("GEN_Q1", lGenUniId)
         Assert.True(lForce)

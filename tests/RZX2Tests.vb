@@ -219,9 +219,9 @@ Public Class RZX2Tests
     <Theory, InlineData(False), InlineData(True)>
     Public Sub MigrationData_ReturnsNineStringsInOrder(ByVal iStandalone As Boolean)
         Dim lRZX2 As IRZX2 = Connect(iStandalone)
-        Dim d(8) As String, lType As String = "", lSubrc As Integer = -1, lMsg As BICS_PROV_T_MESSAGE = Nothing
-        lRZX2.RZX2_MIG3X70_DATA_GET(d(0), d(1), d(2), d(3), d(4), d(5), d(6), d(7), d(8), lType, lSubrc, lMsg)
-        Assert.Equal({"d1", "d2", "d3", "d4", "d5", "d6", "d7", "d8", "d9"}, d)
+        Dim lData(8) As String, lType As String = "", lSubrc As Integer = -1, lMsg As BICS_PROV_T_MESSAGE = Nothing
+        lRZX2.RZX2_MIG3X70_DATA_GET(lData(0), lData(1), lData(2), lData(3), lData(4), lData(5), lData(6), lData(7), lData(8), lType, lSubrc, lMsg)
+        Assert.Equal({"d1", "d2", "d3", "d4", "d5", "d6", "d7", "d8", "d9"}, lData)
         Assert.Equal({"W", "4", "2"}, {lType, CStr(lSubrc), CStr(lMsg.Count)})
         Assert.Equal({"RSZW", "301", "Old data"}, {lMsg(1).MSGID, lMsg(1).MSGNO, lMsg(1).MESSAGE})
     End Sub

@@ -7,7 +7,7 @@ Imports Objs = com.sap.bi.et.Communication.RSOBJS_RFC_INTERFACE
 Imports Report = com.sap.bi.et.Communication.RS_BEX_REPORT
 Imports Xunit
 
-''' <summary>Jobs RSOBJS_RFC_INTERFACE, RS_BEX_REPORT_RFC, RS_MIME_BROWSER, RSBOLAP_BICS and RSBOLAP_BICS_CONSUMER.</summary>
+''' <summary>RSOBJS_RFC_INTERFACE, RS_BEX_REPORT_RFC, RS_MIME_BROWSER, RSBOLAP_BICS and RSBOLAP_BICS_CONSUMER.</summary>
 Public Class RepositoryTests
     Implements IDisposable
 
