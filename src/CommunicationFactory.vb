@@ -2130,11 +2130,12 @@ Public Class CommunicationFactory
         ' LoadSettings assigns that result, so a corrupt temp file resets all settings to False.
         LoadUserSettingsFromTempFile = CType(lSerializer.Deserialize(lFileStream), UserSettings)
         psUserSettings = LoadUserSettingsFromTempFile
-        lFileStream.Close()
 
       Catch ex As Exception
 
         Trace.WriteLine("CommunicationFactory.UserSettings.LoadUserSettingsFromTempFile: " & ex.Message)
+
+      Finally
         If lFileStream IsNot Nothing Then lFileStream.Close()
 
       End Try
